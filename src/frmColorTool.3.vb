@@ -390,7 +390,7 @@ Partial Public Class frmColorTool
                 Else : ComboBox6.BackColor = System.Drawing.Color.White
                 End If
                 ' IndexOf returns -1 only when no entry is True.
-                If Array.IndexOf(pinkList, True) <> -1 Then
+                If System.Array.IndexOf(pinkList, True) <> -1 Then
                     Label14.Show()
                 Else : Label14.Hide()
                 End If

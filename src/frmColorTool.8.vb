@@ -52,6 +52,7 @@ Partial Public Class frmColorTool
             ' A line holding one space is kept so that later lines stay in position.
             file.WriteLine(" ")
             file.WriteLine("Flip Legend")
+            file.WriteLine("false") 'no exclusion
             file.Close()
         Catch exc As Exception
         End Try
@@ -170,7 +171,7 @@ Partial Public Class frmColorTool
         End Try
     End Function
 
-    Private Sub LinkLabel2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         Try
             System.Diagnostics.Process.Start("http://www.colorbrewer.org")
         Catch ex As Exception
@@ -200,7 +201,7 @@ Partial Public Class frmColorTool
     ''' Closes without applying a renderer. RevertNames runs before the window closes. If myvalfrm
     ''' was never created, the inner Try absorbs the error.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Try
             Me.Hide()
             RevertNames()
@@ -220,7 +221,7 @@ Partial Public Class frmColorTool
 
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Try
             ' Index 3 of ComboBox2 works from a value list. An empty list opens the value form
             ' first so writeToFile has entries to write.
@@ -249,7 +250,7 @@ Partial Public Class frmColorTool
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If ComboBox2.SelectedIndex = 3 Then
             Try
                 If myvalfrm.ListBox1.Items.Count < 1 Then
@@ -326,7 +327,7 @@ Partial Public Class frmColorTool
         End Try
     End Sub
 
-    Private Sub Button2_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs)    'copy from
+    Private Sub Button2_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click    'copy from
         Try
             Dim dlg As CopyFrom = New CopyFrom(Me)
             dlg.ShowDialog()
@@ -336,7 +337,7 @@ Partial Public Class frmColorTool
         End Try
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Try
             flipRamp()
             updateBorders()
@@ -346,7 +347,7 @@ Partial Public Class frmColorTool
         End Try
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 
         Try
             ' Tag holds the legend state. "Flip Legend" means unflipped, which is also the last
@@ -368,7 +369,7 @@ Partial Public Class frmColorTool
         End Try
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         Try
             If automatic = True Then
                 If myvalfrm IsNot Nothing Then
@@ -415,7 +416,7 @@ Partial Public Class frmColorTool
         End Try
     End Sub
 
-    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         Try
             If automatic = True Then
                 If ComboBox2.SelectedIndex = 3 Then
@@ -496,7 +497,7 @@ Partial Public Class frmColorTool
         End Try
     End Sub
 
-    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
         Try
             If automatic = True Then
                 If ComboBox3.Items.Count > 0 Then
@@ -588,7 +589,7 @@ Partial Public Class frmColorTool
     End Sub
 
 
-    Private Sub ComboBox5_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox5_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox5.SelectedIndexChanged
         Try
             If automatic = True Then
                 If hascolors = True Then
@@ -621,7 +622,7 @@ Partial Public Class frmColorTool
         End Try
     End Sub
 
-    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox6.SelectedIndexChanged
         Try
             If automatic = True Then
 

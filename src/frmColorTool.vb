@@ -57,7 +57,7 @@ Partial Public Class frmColorTool
 
 #Region "Form-Level Methods"
 
-    Private Sub frmColorTool_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmColorTool_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             '--- Check that there is data on the map
             automatic = True
@@ -464,7 +464,7 @@ Partial Public Class frmColorTool
 
     End Sub
 
-    Private Sub frmColorTool_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmColorTool_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
 
         Try
             '--- Prevent the form from disposing in case the user wants to re-start it

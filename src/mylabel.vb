@@ -45,6 +45,16 @@ Public Class Mylabel
     End Set
   End Property
 
+  ''' <summary>
+  ''' The border colour, as borderColor gives it; the argument is the border width that borderColor
+  ''' takes. createRamp reads a swatch's outline colour as labelArray(k)(2).
+  ''' </summary>
+  Default Public ReadOnly Property Item(ByVal borderWidth As Double) As Color
+    Get
+      Return Me.borderColor(borderWidth)
+    End Get
+  End Property
+
   Public Property bordertype(Optional ByVal borderWidth As Double = 2) As Integer
     Get
       bordertype = 0
