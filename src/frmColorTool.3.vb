@@ -400,6 +400,25 @@ Partial Public Class frmColorTool
         End Try
     End Sub
 
+  ''' <summary>
+  ''' A click on the outline colour opens the custom colour dialog: ComboBox9's "Custom..." choice,
+  ''' or the dialog itself when that choice is already made.
+  ''' </summary>
+  Private Sub Label16_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label16.Click
+    If ComboBox9.SelectedIndex <> 4 Then
+      ComboBox9.SelectedIndex = 4
+    ElseIf ColorDialog1.ShowDialog() = DialogResult.OK Then
+      Label16.BackColor = ColorDialog1.Color
+    End If
+  End Sub
+
+  Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
+    ' The swatch borders take the outline width, as they take its colour.
+    If Not setup Then
+      updateBorders()
+    End If
+  End Sub
+
   Private Sub Label16_BackColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label16.BackColorChanged
     ' Borders are not refreshed while setup is True, which matches how showpink behaves.
     If Not setup Then

@@ -467,9 +467,8 @@ Partial Public Class frmColorTool
     Private Sub frmColorTool_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
 
         Try
-            '--- Prevent the form from disposing in case the user wants to re-start it
-            MyBase.Finalize()
-
+            '--- A form shown with ShowDialog is only hidden when it closes, so the user can re-start it;
+            '--- finalizing it here destroyed its window while it closed and hung the host
         Catch ex As Exception
 
         End Try
