@@ -40,7 +40,6 @@ Public Class OpeningTests
 
     <Fact>
     Public Sub OpeningListsLayersWithUniqueNamesTheirFieldsAndSchemesAndWritesDefaults()
-        TestData.ForgetSettings()
         Dim data As New TestData
         Dim app = TestData.App(data.Shapefile("parcels", "polygon", {1, 2, 3, 4, 5, 6}),
                                data.Shapefile("b/parcels", "polygon", {7, 8}))

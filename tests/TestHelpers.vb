@@ -12,8 +12,10 @@ Imports NetTopologySuite.Geometries
 Public Class TestData
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "ctp-" & Guid.NewGuid().ToString("N"))
 
+    ''' <summary>Each test starts without ColorTool's saved settings.</summary>
     Public Sub New()
         Directory.CreateDirectory(Folder)
+        ForgetSettings()
     End Sub
 
     ''' <summary>A shapefile (name may hold a subfolder) of one feature per value: VALUE (double), CODE (integer, value mod 7), TYPE (text).</summary>
@@ -79,7 +81,6 @@ Public Class Dialog
     Private ReadOnly dialogSteps As New Queue(Of Action(Of Form))
     Public ReadOnly Messages As New List(Of String)
     Public Form As Form
-    Private busy As Boolean
 
     Private Shared Function StartUiThread() As Thread
         Dim t As New Thread(Sub()
@@ -116,24 +117,31 @@ Public Class Dialog
         Dim failure As Exception = Nothing
         Dim done As New ManualResetEventSlim
         work.Add(Sub()
-                     Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
-                     AddHandler timer.Tick, Sub()
-                                                Try
-                                                    Tick()
-                                                Catch ex As Exception
-                                                    If failure Is Nothing Then failure = ex
-                                                    CloseAll()
-                                                End Try
-                                            End Sub
+                     ' Mono does not fire a timer again while its Tick runs, so message boxes and
+                     ' dialogs that a step opens are answered by a second timer.
+                     Dim stepTimer As New System.Windows.Forms.Timer With {.Interval = 50}
+                     Dim watchTimer As New System.Windows.Forms.Timer With {.Interval = 50}
+                     Dim guard = Sub(tick As Action)
+                                     Try
+                                         tick()
+                                     Catch ex As Exception
+                                         If failure Is Nothing Then failure = ex
+                                         CloseAll()
+                                     End Try
+                                 End Sub
+                     AddHandler stepTimer.Tick, Sub() guard(AddressOf DoStep)
+                     AddHandler watchTimer.Tick, Sub() guard(AddressOf Watch)
                      Try
-                         timer.Start()
+                         stepTimer.Start()
+                         watchTimer.Start()
                          Dim command As New ColorToolPro9.ColorTool9
                          command.OnCreate(app)
                          command.OnClick()
                      Catch ex As Exception
                          If failure Is Nothing Then failure = ex
                      Finally
-                         timer.Dispose()
+                         stepTimer.Dispose()
+                         watchTimer.Dispose()
                          CloseAll()
                          done.Set()
                      End Try
@@ -143,29 +151,35 @@ Public Class Dialog
         If steps.Count > 0 Then Throw New Exception(steps.Count & " steps were not done")
     End Sub
 
-    Private Sub Tick()
-        Dim open = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
-        Dim main As Form = open.FirstOrDefault(Function(f) TypeOf f Is ColorToolPro9.frmColorTool)
-        If main IsNot Nothing Then Form = main
-        Dim other As Form = open.LastOrDefault(Function(f) Not TypeOf f Is ColorToolPro9.frmColorTool)
-        If other IsNot Nothing AndAlso other.GetType().Name.Contains("MessageBox") Then
-            Messages.Add(String.Join(" ", other.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " " & other.Text)
+    Private Function OpenForms() As List(Of Form)
+        Return Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+    End Function
+
+    ''' <summary>Answers a message box, or does the next dialog step on another window.</summary>
+    Private Sub Watch()
+        Dim other As Form = OpenForms().LastOrDefault(Function(f) Not TypeOf f Is ColorToolPro9.frmColorTool)
+        If other Is Nothing Then Exit Sub
+        If other.GetType().Name.Contains("MessageBox") Then
+            Dim text = other.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Messages.Add(other.Text & ": " & CStr(If(text Is Nothing, "", text.GetValue(other))))
             Dim wanted As DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
             Dim buttons = other.Controls.OfType(Of Button)().ToList()
             Dim button = buttons.FirstOrDefault(Function(b) b.DialogResult = wanted)
             If button Is Nothing Then button = buttons.First()
             button.PerformClick()
-        ElseIf other IsNot Nothing Then
+        Else
             If dialogSteps.Count = 0 Then Throw New Exception("Unexpected window: " & other.Text)
             dialogSteps.Dequeue()(other)
-        ElseIf Not busy AndAlso main IsNot Nothing AndAlso steps.Count > 0 Then
-            busy = True
-            Try
-                steps.Dequeue()(main)
-            Finally
-                busy = False
-            End Try
         End If
+    End Sub
+
+    ''' <summary>Does the next step on the dialog once it is the only window open.</summary>
+    Private Sub DoStep()
+        Dim open = OpenForms()
+        Dim main As Form = open.FirstOrDefault(Function(f) TypeOf f Is ColorToolPro9.frmColorTool)
+        If main Is Nothing OrElse open.Count > 1 OrElse steps.Count = 0 Then Exit Sub
+        Form = main
+        steps.Dequeue()(main)
     End Sub
 
     Private Sub CloseAll()
@@ -176,6 +190,10 @@ Public Class Dialog
 
     Public Shared Function Ctl(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return CType(parent.Controls.Find(name, True).Single(), T)
+    End Function
+
+    Public Shared Function Controls(Of T As Control)(ByVal parent As Control) As IEnumerable(Of T)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) Controls(Of T)(c).Concat(If(TypeOf c Is T, {CType(c, T)}, {})))
     End Function
 
     Public Shared Function Items(ByVal combo As ComboBox) As List(Of String)
