@@ -39,20 +39,20 @@ Public Class AddValuesfrm
     End Sub
 
     Private Sub InitializeComponent()
-        Label1 = New Label With {.Text = "Field:", .Location = New Point(8, 11), .Size = New Size(40, 16)}
-        ComboBox1 = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(48, 8), .Size = New Size(352, 21)}
-        Label2 = New Label With {.Text = "Values in the field:", .Location = New Point(8, 36), .Size = New Size(150, 16)}
-        ListBox3 = New ListBox With {.SelectionMode = SelectionMode.MultiExtended, .Location = New Point(8, 54), .Size = New Size(150, 160)}
-        Button1 = New Button With {.Text = "Add >", .Location = New Point(166, 90), .Size = New Size(72, 24)}
-        Button2 = New Button With {.Text = "< Remove", .Location = New Point(166, 122), .Size = New Size(72, 24)}
-        Label3 = New Label With {.Text = "Picked values and their labels:", .Location = New Point(246, 36), .Size = New Size(200, 16)}
-        ListBox1 = New ListBox With {.Location = New Point(246, 54), .Size = New Size(76, 134)}
-        ListBox2 = New ListBox With {.Location = New Point(324, 54), .Size = New Size(76, 134)}
-        TextBox1 = New TextBox With {.Location = New Point(246, 194), .Size = New Size(100, 20)}
-        Button3 = New Button With {.Text = "Label", .Location = New Point(350, 192), .Size = New Size(50, 24)}
-        RichTextBox1 = New RichTextBox With {.ReadOnly = True, .WordWrap = False, .Location = New Point(8, 224), .Size = New Size(194, 90)}
-        RichTextBox2 = New RichTextBox With {.ReadOnly = True, .WordWrap = False, .Location = New Point(206, 224), .Size = New Size(194, 90)}
-        Button4 = New Button With {.Text = "Done", .Location = New Point(164, 322), .Size = New Size(80, 24), .DialogResult = DialogResult.OK}
+        Label1 = New Label With {.Name = "Label1", .Text = "Field:", .Location = New Point(8, 11), .Size = New Size(40, 16)}
+        ComboBox1 = New ComboBox With {.Name = "ComboBox1", .DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(48, 8), .Size = New Size(352, 21)}
+        Label2 = New Label With {.Name = "Label2", .Text = "Values in the field:", .Location = New Point(8, 36), .Size = New Size(150, 16)}
+        ListBox3 = New ListBox With {.Name = "ListBox3", .SelectionMode = SelectionMode.MultiExtended, .Location = New Point(8, 54), .Size = New Size(150, 160)}
+        Button1 = New Button With {.Name = "Button1", .Text = "Add >", .Location = New Point(166, 90), .Size = New Size(72, 24)}
+        Button2 = New Button With {.Name = "Button2", .Text = "< Remove", .Location = New Point(166, 122), .Size = New Size(72, 24)}
+        Label3 = New Label With {.Name = "Label3", .Text = "Picked values and their labels:", .Location = New Point(246, 36), .Size = New Size(200, 16)}
+        ListBox1 = New ListBox With {.Name = "ListBox1", .Location = New Point(246, 54), .Size = New Size(76, 134)}
+        ListBox2 = New ListBox With {.Name = "ListBox2", .Location = New Point(324, 54), .Size = New Size(76, 134)}
+        TextBox1 = New TextBox With {.Name = "TextBox1", .Location = New Point(246, 194), .Size = New Size(100, 20)}
+        Button3 = New Button With {.Name = "Button3", .Text = "Label", .Location = New Point(350, 192), .Size = New Size(50, 24)}
+        RichTextBox1 = New RichTextBox With {.Name = "RichTextBox1", .ReadOnly = True, .WordWrap = False, .Location = New Point(8, 224), .Size = New Size(194, 90)}
+        RichTextBox2 = New RichTextBox With {.Name = "RichTextBox2", .ReadOnly = True, .WordWrap = False, .Location = New Point(206, 224), .Size = New Size(194, 90)}
+        Button4 = New Button With {.Name = "Button4", .Text = "Done", .Location = New Point(164, 322), .Size = New Size(80, 24), .DialogResult = DialogResult.OK}
         Controls.AddRange(New Control() {Label1, ComboBox1, Label2, ListBox3, Button1, Button2, Label3, ListBox1, ListBox2, TextBox1, Button3, RichTextBox1, RichTextBox2, Button4})
         AcceptButton = Button4
         ClientSize = New Size(408, 354)
@@ -138,7 +138,9 @@ Public Class AddValuesfrm
         End Using
     End Sub
 
+    ''' <summary>A field chosen here is ColorTool's field too.</summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+        If MyTool.ComboBox1.SelectedIndex <> ComboBox1.SelectedIndex Then MyTool.ComboBox1.SelectedIndex = ComboBox1.SelectedIndex
         getlist()
     End Sub
 

@@ -140,4 +140,49 @@ Partial Public Class frmColorTool
         End Try
     End Sub
 
+    ''' <summary>Add Unique Values: the values window, then its picks written to unique.ctp.</summary>
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        Try
+            myvalfrm.ShowDialog()
+            myvalfrm.writeToFile()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>Use Exclusion shows the exclusion group and lets it be used.</summary>
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
+        GroupBox13.Visible = CheckBox1.Checked
+        GroupBox13.Enabled = CheckBox1.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Adds the condition "field" operator value to the exclusion statement. A second condition is
+    ''' joined with OR, so a feature that matches either is excluded. A value that is not a number is
+    ''' quoted as text.
+    ''' </summary>
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        If ComboBox7.Text = "" Or ComboBox8.Text = "" Or Exclusion.Text = "" Then Exit Sub
+        Dim value As String = Exclusion.Text.Trim()
+        If Not IsNumeric(value) Then value = "'" & value.Replace("'", "''") & "'"
+        Dim condition As String = """" & ComboBox7.Text & """ " & ComboBox8.Text & " " & value
+        If TextBox2.Text.Trim() = "" Then
+            TextBox2.Text = condition
+        Else
+            TextBox2.Text = TextBox2.Text & " OR " & condition
+        End If
+    End Sub
+
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+        TextBox2.Text = ""
+    End Sub
+
+    ''' <summary>The colour that excluded features are drawn in.</summary>
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        ColorDialog1.Color = Button7.BackColor
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then
+            Button7.BackColor = ColorDialog1.Color
+        End If
+    End Sub
+
 End Class
