@@ -46,6 +46,14 @@ Public Class TestData
         Return file
     End Function
 
+    ''' <summary>An ESRI ASCII grid of one row; Nothing is a NODATA cell (-9999).</summary>
+    Public Function Grid(ByVal name As String, ByVal cells() As Double?) As String
+        Dim file As String = Path.Combine(Folder, name & ".asc")
+        Dim text = String.Join(" ", cells.Select(Function(c) If(c.HasValue, c.Value.ToString(Globalization.CultureInfo.InvariantCulture), "-9999")))
+        IO.File.WriteAllText(file, "ncols " & cells.Length & vbLf & "nrows 1" & vbLf & "xllcorner 0" & vbLf & "yllcorner 0" & vbLf & "cellsize 1" & vbLf & "NODATA_value -9999" & vbLf & text & vbLf)
+        Return file
+    End Function
+
     ''' <summary>An application whose map holds the given files, in order.</summary>
     Public Shared Function App(ByVal ParamArray files() As String) As MxApplication
         Dim application As New MxApplication
