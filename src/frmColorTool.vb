@@ -530,7 +530,7 @@ Partial Public Class frmColorTool
                 pmap = pMxDoc.Maps.Item(i)
 
                 For w = 0 To pmap.LayerCount - 1
-                    If (pmap.Layer(w).Name <> CStr(ComboBox4.Items(j))) Then
+                    If (j >= ComboBox4.Items.Count OrElse pmap.Layer(w).Name <> CStr(ComboBox4.Items(j))) Then
                         validateLayers = False
                         Exit For
                     Else
