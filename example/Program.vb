@@ -41,7 +41,7 @@ Module Program
         Next
 
         RegisterPlugin()
-        For Each key In MxCommandBars.Category.Keys
+        For Each key In MxCommandBars.Keys
             Dim bar As BaseToolbar = Activator.CreateInstance(ClassOf(key))
             For i As Integer = 0 To bar.ItemCount - 1
                 Dim command As ICommand = Activator.CreateInstance(ClassOf(bar.ItemID(i)))

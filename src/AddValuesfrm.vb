@@ -63,24 +63,15 @@ Public Class AddValuesfrm
         Text = "Add Unique Values"
     End Sub
 
-    ''' <summary>The layer chosen in ColorTool's layer list (names are unique while ColorTool is open).</summary>
-    Private Function selectedLayer() As ILayer
-        Dim pMxDoc As IMxDocument = CType(m_app.Document, IMxDocument)
-        Dim i, w As Integer
-        For i = 0 To pMxDoc.Maps.Count - 1
-            For w = 0 To pMxDoc.Maps.Item(i).LayerCount - 1
-                If pMxDoc.Maps.Item(i).Layer(w).Name = CStr(MyTool.ComboBox4.Text) Then Return pMxDoc.Maps.Item(i).Layer(w)
-            Next
-        Next
-        Return Nothing
-    End Function
-
-    ''' <summary>Lists the distinct values of the chosen field of the layer.</summary>
+    ''' <summary>Lists the distinct values of the chosen field of the layer chosen in ColorTool.</summary>
     Public Sub getlist()
         ListBox3.Items.Clear()
         Try
-            Dim pTable As ITable = selectedLayer()
-            If pTable Is Nothing Or ComboBox1.Text = "" Then Exit Sub
+            If ComboBox1.Text = "" Then Exit Sub
+            Dim pframe, clyr As Integer
+            MyTool.GetMyFrame(pframe, clyr)
+            Dim pTable As ITable = TryCast(CType(m_app.Document, IMxDocument).Maps.Item(pframe).Layer(clyr), ITable)
+            If pTable Is Nothing Then Exit Sub
             Dim pTableHist As ITableHistogram = New TableHistogram
             pTableHist.Table = pTable
             pTableHist.Field = ComboBox1.Text

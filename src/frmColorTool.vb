@@ -569,7 +569,7 @@ Partial Public Class frmColorTool
     ''' holding the maps' layers in order. Example: maps with 3, 0 and 4 layers and index 5 give
     ''' frame 2, item 2; index 3 with maps of 3 and 4 layers gives frame 1, item 0.
     ''' </summary>
-    Private Sub GetMyFrame(ByRef frame As Integer, ByRef item As Integer)
+    Friend Sub GetMyFrame(ByRef frame As Integer, ByRef item As Integer)
         '--- obtain the index of the layer group as well as the layer name
         ' send the number of layers in each group to reel it in and obtain the group and name from the index of comboBox4
         Dim pMxDoc As IMxDocument = CType(m_app.Document, IMxDocument)

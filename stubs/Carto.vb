@@ -3,7 +3,6 @@
 ' the table histogram, and the page layout with its legend. Map.Refresh is the stand-in's drawing:
 ' it prints every layer's renderer as plain text.
 Imports System.Globalization
-Imports System.IO
 Imports ESRI.ArcGIS.Display
 Imports ESRI.ArcGIS.esriSystem
 Imports ESRI.ArcGIS.Geodatabase
@@ -583,7 +582,6 @@ Namespace ESRI.ArcGIS.Carto
         Implements IMap, IActiveView
         Private ReadOnly layers As New List(Of ILayer)
         Public Property Name() As String = "Layers" Implements IMap.Name
-        Public Shared Property Output() As TextWriter = Console.Out
 
         Public ReadOnly Property LayerCount() As Integer Implements IMap.LayerCount
             Get
@@ -601,7 +599,7 @@ Namespace ESRI.ArcGIS.Carto
 
         Public Sub Refresh() Implements IActiveView.Refresh
             For Each l In layers
-                Output.Write(RendererText.Describe(l))
+                Console.Write(RendererText.Describe(l))
             Next
         End Sub
         ''' <summary>Only a redraw of the geography draws the layers again.</summary>

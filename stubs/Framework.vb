@@ -191,40 +191,28 @@ End Namespace
 
 Namespace ESRI.ArcGIS.ADF.CATIDs
 
-    ''' <summary>The component categories: the class keys registered in each.</summary>
-    Public Class ComponentCategory
-        Private ReadOnly m_keys As New List(Of String)
-        Public ReadOnly Property Keys() As IList(Of String)
+    ''' <summary>A component category: the class keys registered in it, one list for each category class.</summary>
+    Public MustInherit Class ComponentCategory(Of TCategory)
+        Private Shared ReadOnly m_keys As New List(Of String)
+        Public Shared ReadOnly Property Keys() As IList(Of String)
             Get
                 Return m_keys.AsReadOnly()
             End Get
         End Property
-        Public Sub Register(ByVal regKey As String)
+        Public Shared Sub Register(ByVal regKey As String)
             If Not m_keys.Contains(regKey) Then m_keys.Add(regKey)
         End Sub
-        Public Sub Unregister(ByVal regKey As String)
+        Public Shared Sub Unregister(ByVal regKey As String)
             m_keys.Remove(regKey)
         End Sub
     End Class
 
     Public NotInheritable Class MxCommands
-        Public Shared ReadOnly Category As New ComponentCategory
-        Public Shared Sub Register(ByVal regKey As String)
-            Category.Register(regKey)
-        End Sub
-        Public Shared Sub Unregister(ByVal regKey As String)
-            Category.Unregister(regKey)
-        End Sub
+        Inherits ComponentCategory(Of MxCommands)
     End Class
 
     Public NotInheritable Class MxCommandBars
-        Public Shared ReadOnly Category As New ComponentCategory
-        Public Shared Sub Register(ByVal regKey As String)
-            Category.Register(regKey)
-        End Sub
-        Public Shared Sub Unregister(ByVal regKey As String)
-            Category.Unregister(regKey)
-        End Sub
+        Inherits ComponentCategory(Of MxCommandBars)
     End Class
 
 End Namespace

@@ -12,14 +12,14 @@ Public Class OpeningTests
         Dim toolbarKey As String = "HKEY_CLASSES_ROOT\CLSID\{" & GetType(VELNOMEX_Toolbar).GUID.ToString() & "}"
         ColorTool9.OnRegister(commandKey)
         VELNOMEX_Toolbar.RegisterFunction(GetType(VELNOMEX_Toolbar))
-        Assert.Contains(commandKey, MxCommands.Category.Keys)
-        Assert.Contains(toolbarKey, MxCommandBars.Category.Keys)
+        Assert.Contains(commandKey, MxCommands.Keys)
+        Assert.Contains(toolbarKey, MxCommandBars.Keys)
         Assert.Equal(New Guid(VELNOMEX_Toolbar.ClassId), GetType(VELNOMEX_Toolbar).GUID)
 
         ColorTool9.OnUnRegister(commandKey)
         VELNOMEX_Toolbar.UnregisterFunction(GetType(VELNOMEX_Toolbar))
-        Assert.DoesNotContain(commandKey, MxCommands.Category.Keys)
-        Assert.DoesNotContain(toolbarKey, MxCommandBars.Category.Keys)
+        Assert.DoesNotContain(commandKey, MxCommands.Keys)
+        Assert.DoesNotContain(toolbarKey, MxCommandBars.Keys)
     End Sub
 
     <Fact>
