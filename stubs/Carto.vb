@@ -420,14 +420,7 @@ Namespace ESRI.ArcGIS.Carto
         End Property
 
         Public Sub Update() Implements IRasterRenderer.Update
-            Dim counts As New SortedDictionary(Of Double, Integer)
-            For Each cell In Raster.Cells
-                If cell.HasValue Then
-                    Dim n As Integer = 0
-                    counts.TryGetValue(cell.Value, n)
-                    counts(cell.Value) = n + 1
-                End If
-            Next
+            Dim counts = Histograms.Tally(From cell In Raster.Cells Where cell.HasValue Select cell.Value)
             Dim classifier As IClassifyGEN = Histograms.ClassifierFor(ClassificationMethod)
             Dim numClasses As Integer = ClassCount
             classifier.Classify(counts.Keys.ToArray(), counts.Values.ToArray(), numClasses)
@@ -467,15 +460,8 @@ Namespace ESRI.ArcGIS.Carto
             Dim rows As IEnumerable(Of Object()) = Table.Rows
             If Exclusion IsNot Nothing AndAlso Exclusion.ExclusionClause <> "" Then rows = Histograms.Without(Table, Exclusion.ExclusionClause)
             Dim isText As Boolean = Table.Fields(index).Type = esriFieldType.esriFieldTypeString
-            Dim counts As New SortedDictionary(Of Object, Integer)
-            For Each row In rows
-                Dim v As Object = row(index)
-                If v Is Nothing OrElse TypeOf v Is DBNull Then Continue For
-                v = If(isText, CObj(CStr(v)), CObj(CDbl(v)))
-                Dim n As Integer = 0
-                counts.TryGetValue(v, n)
-                counts(v) = n + 1
-            Next
+            Dim counts = Histograms.Tally(From row In rows Where row(index) IsNot Nothing AndAlso Not TypeOf row(index) Is DBNull
+                                          Select If(isText, CObj(CStr(row(index))), CObj(CDbl(row(index)))))
             If isText Then
                 doubleArrayValues = counts.Keys.Select(Function(k) CStr(k)).ToArray()
             Else
@@ -513,6 +499,17 @@ Namespace ESRI.ArcGIS.Carto
                 If Not matched.Contains(i) Then kept.Add(table.Rows(i))
             Next
             Return kept
+        End Function
+
+        ''' <summary>How often each value occurs, the values sorted.</summary>
+        Friend Function Tally(Of T)(ByVal values As IEnumerable(Of T)) As SortedDictionary(Of T, Integer)
+            Dim counts As New SortedDictionary(Of T, Integer)
+            For Each v In values
+                Dim n As Integer = 0
+                counts.TryGetValue(v, n)
+                counts(v) = n + 1
+            Next
+            Return counts
         End Function
 
         Friend Function ClassifierFor(ByVal method As UID) As IClassifyGEN
