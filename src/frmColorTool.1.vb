@@ -28,6 +28,7 @@ Partial Public Class frmColorTool
         ReDim pinkList(5)
         labelArray = New Mylabel() {Label1, Label2, Label3, Label4, Label5, Label6, Label7, Label8, Label9, Label10}
         fieldtype = New ESRI.ArcGIS.esriSystem.Array
+        setup = True ' until Load has read the last settings
     End Sub
 
     'Form overrides dispose to clean up the component list.

@@ -678,6 +678,8 @@ Partial Public Class frmColorTool
 
                         Label16.BackColor = Color.FromArgb(r, g, b)
                 End Select
+            ElseIf symfile = "3" Then ' a custom colour's lines are in the file whatever the combo's state
+                sr.ReadLine() : sr.ReadLine() : sr.ReadLine()
             End If
 
             nolbl = sr.ReadLine

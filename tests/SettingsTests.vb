@@ -1,3 +1,4 @@
+Imports System.IO
 Imports ESRI.ArcGIS.ArcMapUI
 Imports ESRI.ArcGIS.Carto
 Imports ColorToolPro9
@@ -40,6 +41,32 @@ Public Class SettingsTests
         Dim expected = {"Natural Breaks (Jenks)", "Medium Variety (Set2)", "4", "3", "Un-Flip Ramp", "Un-Flip Legend"}
         Assert.Equal(expected, onB)
         Assert.Equal(expected, backOnA)
+    End Sub
+
+    <Fact>
+    Public Sub ACustomOutlineInTheLastSettingsOpensWithoutTheColourDialogAndIsReadPastOnALineLayer()
+        Dim data As New TestData
+        File.WriteAllLines(Path.Combine(Path.GetTempPath(), "prev.ctp"), {"Light Blue-Dark Blue (Blues)", "Not", "3", "255", "0", "0", "1.5", "Equal Interval", "2", "4", "Seq", "VALUE", "Flip Legend", "false"})
+        Dim app = TestData.App(data.Shapefile("parcels", "polygon", {1, 2, 3, 4, 5, 6, 7, 8}), data.Shapefile("roads", "line", {1, 2, 3, 4, 5, 6, 7, 8}))
+        Dim outline As String = Nothing, onRoads As String() = Nothing, excluding As Boolean = True
+        Dim dialog As New Dialog
+        dialog.Then(Sub(f)
+                        outline = Dialog.Ctl(Of ComboBox)(f, "ComboBox9").Text
+                        Dialog.Click(f, "Button1")
+                        Dialog.Choose(f, "ComboBox4", "roads")
+                        onRoads = State(f)
+                        excluding = Dialog.Ctl(Of CheckBox)(f, "CheckBox1").Checked
+                        Dialog.Click(f, "Button1")
+                        Dialog.Click(f, "Button4")
+                    End Sub).Run(app)
+        Assert.Equal("Custom...", outline)
+        Assert.Contains("outline 255,0,0 width 1.5", RendererText.Describe(TestData.Layers(app)(0)))
+        Assert.Equal({"Equal Interval", "Light Blue-Dark Blue (Blues)", "4"}, onRoads.Take(3))
+        Assert.False(excluding)
+        Dim roads = RendererText.Describe(TestData.Layers(app)(1))
+        Assert.StartsWith("Layer ""roads"": class breaks on VALUE, EqualInterval, 4 classes", roads)
+        Assert.DoesNotContain("exclu", roads.ToLower())
+        Assert.Equal({"Equal Interval", "2", "4"}, File.ReadAllLines(Path.Combine(Path.GetTempPath(), "prev.ctp")).Skip(4).Take(3))
     End Sub
 
     <Fact>
