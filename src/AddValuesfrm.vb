@@ -83,7 +83,7 @@ Public Class AddValuesfrm
                 ListBox3.Items.Add(CStr(v))
             Next
         Catch ex As Exception
-            MsgBox("The values of '" & ComboBox1.Text & "' could not be read." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Add Unique Values")
+
         End Try
     End Sub
 

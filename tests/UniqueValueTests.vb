@@ -1,5 +1,7 @@
 Imports ESRI.ArcGIS.Carto
 Imports ESRI.ArcGIS.Display
+Imports NetTopologySuite.Features
+Imports NetTopologySuite.Geometries
 
 Public Class UniqueValueTests
 
@@ -60,6 +62,39 @@ Public Class UniqueValueTests
         Assert.Equal("TYPE", r.Field(0))
         Assert.Equal({"A=Alpha=102,194,165", "B=Beta=252,141,98", "C=Gamma=141,160,203", "D=Delta=231,138,195"}, Values(r))
         Assert.Equal({"A=Alpha", "B=Beta", "C=Gamma", "D=Delta"}, again)
+    End Sub
+
+    <Fact>
+    Public Sub SwitchingToALayerWithOtherFieldsWhileUniqueValuesIsChosenListsItsValuesWithoutAMessage()
+        Dim data As New TestData
+        Dim roads As String = IO.Path.Combine(data.Folder, "roads.shp")
+        NetTopologySuite.IO.Esri.Shapefile.WriteAllFeatures({30, 50, 70, 90, 110}.Select(Function(speed, i) CType(New Feature(New GeometryFactory().CreateLineString({New Coordinate(i, 0), New Coordinate(i + 1, 1)}), New AttributesTable From {{"SPEED", speed}}), IFeature)), roads)
+        Dim app = TestData.App(data.Shapefile("parcels", "polygon", {1, 2, 3, 4}), roads)
+        Dim listed As String() = Nothing
+        Dim dialog As New Dialog
+        dialog.OnDialog(Pick()) _
+              .OnDialog(Sub(window)
+                            Dim values = Dialog.Ctl(Of ListBox)(window, "ListBox3")
+                            listed = values.Items.Cast(Of String)().ToArray()
+                            For i As Integer = 0 To 2
+                                values.SetSelected(i, True)
+                            Next
+                            Dialog.Click(window, "Button1")
+                            Dialog.Click(window, "Button4")
+                        End Sub) _
+              .Then(Sub(f)
+                        Dialog.Choose(f, "ComboBox1", "CODE")
+                        Dialog.Choose(f, "ComboBox5", "3")
+                        Dialog.Choose(f, "ComboBox2", "Unique Values")
+                        Dialog.Click(f, "Button1")
+                        Dialog.Choose(f, "ComboBox4", "roads")
+                        Dialog.Click(f, "Button1")
+                        Dialog.Click(f, "Button4")
+                    End Sub).Run(app)
+        Assert.DoesNotContain(dialog.Messages, Function(m) m.StartsWith("Add Unique Values"))
+        Assert.Equal({"30", "50", "70", "90", "110"}, listed)
+        Dim r As UniqueValueRenderer = CType(TestData.Layers(app)(1), IGeoFeatureLayer).Renderer
+        Assert.Equal({"30", "50", "70"}, Enumerable.Range(0, r.ValueCount).Select(Function(i) r.Value(i)))
     End Sub
 
     <Fact>
