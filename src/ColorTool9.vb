@@ -43,7 +43,7 @@ Partial Public Class ColorTool9
 #End Region
 
 #Region "Member variables"
-    Private m_enabled As Boolean = True
+    Private m_enabled As Boolean = False
     Private m_bitmap As Bitmap
     Private m_hBitmap As IntPtr
     Private m_app As ESRI.ArcGIS.Framework.IApplication
@@ -124,10 +124,12 @@ Partial Public Class ColorTool9
         ' ShowDialog blocks until the user closes the form.
         frmcolortool.ShowDialog()
         SetWindowLong(frmcolortool.Handle.ToInt32, -8, m_app.hWnd)
+        frmcolortool.Dispose()
     End Sub
 
     Sub OnCreate(ByVal hook As Object) Implements ESRI.ArcGIS.SystemUI.ICommand.OnCreate
-        ' Only an ArcMap application hook is stored. Any other hook leaves m_app unset.
+        ' Only an ArcMap application hook is stored and enables the command. Any other hook
+        ' leaves m_app unset and the command disabled.
         If Not hook Is Nothing AndAlso TypeOf hook Is ESRI.ArcGIS.ArcMapUI.IMxApplication Then
             m_app = hook
             m_enabled = True

@@ -373,6 +373,13 @@ Partial Public Class frmColorTool
                         Me.PictureBox4.BackgroundImage = My.Resources.lcd_N
                         Me.PictureBox5.BackgroundImage = My.Resources.crt_N
                         Me.PictureBox6.BackgroundImage = My.Resources.book_N
+                    Case Else
+                        Me.PictureBox1.BackgroundImage = Nothing
+                        Me.PictureBox2.BackgroundImage = Nothing
+                        Me.PictureBox3.BackgroundImage = Nothing
+                        Me.PictureBox4.BackgroundImage = Nothing
+                        Me.PictureBox5.BackgroundImage = Nothing
+                        Me.PictureBox6.BackgroundImage = Nothing
                 End Select
 
             Case "Light Grey-Dark Grey (Greys)"
@@ -588,6 +595,13 @@ Partial Public Class frmColorTool
                 End Select
 
             Case "(Pastel2)"
+                ' Pastel2 has no ratings, so its icons are blanked.
+                Me.PictureBox1.BackgroundImage = Nothing
+                Me.PictureBox2.BackgroundImage = Nothing
+                Me.PictureBox3.BackgroundImage = Nothing
+                Me.PictureBox4.BackgroundImage = Nothing
+                Me.PictureBox5.BackgroundImage = Nothing
+                Me.PictureBox6.BackgroundImage = Nothing
             Case "Pink-Yellow-Green (PiYG)"
                 ' Pink-Yellow-Green is rated for 3 to 8 classes, so 9 is blanked.
                 Select Case groups

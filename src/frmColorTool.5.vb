@@ -47,9 +47,9 @@ Partial Public Class frmColorTool
         Dim pLayerr As ILayer
 
         ' VB sizes the array by its upper bound, so it holds ComboBox4.Items.Count + 1 slots.
-        ' Slots are indexed by layer position inside a map, so a layer in a later map writes the
-        ' same slot as the layer at that position in an earlier map.
+        ' Slots run on across the maps in ComboBox4's order: a map's layers start at first.
         Dim ramps(ComboBox4.Items.Count) As String
+        Dim first As Integer = 0
         Try
             pLayerr = pMap.Layer(pLayer)
             'this part determines which kind of layer the user selects and which kind of renderer
@@ -87,10 +87,10 @@ Partial Public Class frmColorTool
                                 If Not pGFLayer.Renderer Is Nothing Then
                                     If TypeOf pGFLayer.Renderer Is ClassBreaksRenderer Then
                                         pClassBreaks = pGFLayer.Renderer
-                                        ramps(lyr) = pClassBreaks.ColorRamp
+                                        ramps(first + lyr) = pClassBreaks.ColorRamp
                                     ElseIf TypeOf pGFLayer.Renderer Is UniqueValueRenderer Then
                                         pUVR = pGFLayer.Renderer
-                                        ramps(lyr) = pUVR.ColorScheme
+                                        ramps(first + lyr) = pUVR.ColorScheme
                                     End If
                                 Else
                                     ' This throw is caught just below, so a layer without a
@@ -113,11 +113,11 @@ Partial Public Class frmColorTool
                                     If TypeOf pRasRenderer Is IRasterClassifyColorRampRenderer Then
                                         pRasClassRen = pRasRenderer
                                         pRasClassUIProps = pRasClassRen
-                                        ramps(lyr) = pRasClassUIProps.ColorRamp
+                                        ramps(first + lyr) = pRasClassUIProps.ColorRamp
                                     ElseIf TypeOf pRasRenderer Is IRasterStretchColorRampRenderer Then
                                         pRasStretchUIProps = pRasRenderer
                                         pRasColorRampProps = pRasStretchUIProps
-                                        ramps(lyr) = pRasColorRampProps.ColorRamp.Name
+                                        ramps(first + lyr) = pRasColorRampProps.ColorRamp.Name
                                     ElseIf TypeOf pRasRenderer Is IRasterUniqueValueRenderer Then
                                     End If
                                 Else
@@ -127,12 +127,13 @@ Partial Public Class frmColorTool
                             End Try
                         Else
                             ' Layers that are neither feature nor raster layers are marked "none".
-                            ramps(lyr) = "none"
+                            ramps(first + lyr) = "none"
                         End If
                     Catch ex As Exception
-                        ramps(lyr) = "none"
+                        ramps(first + lyr) = "none"
                     End Try
                 Next
+                first += pMap.LayerCount
             Next
             ' This runs only after every map has been scanned, so it receives every ramp name
             ' gathered.
@@ -184,11 +185,16 @@ Partial Public Class frmColorTool
                         Dim fillSymbol As ISimpleFillSymbol = New SimpleFillSymbol
                         fillSymbol.Color = pcolor
                         fillSymbol.Style = esriSimpleFillStyle.esriSFSSolid
-                        fillSymbol.Outline = New SimpleLineSymbol
-                        fillSymbol.Outline.Color().RGB = RGB(Label16.BackColor.R, Label16.BackColor.G, Label16.BackColor.B)
+                        ' The outline and its colour are built first and then assigned: the
+                        ' symbol keeps copies of what it is given.
+                        Dim outline As ILineSymbol = New SimpleLineSymbol
+                        Dim outlineColor As IRgbColor = New RgbColor
+                        outlineColor.RGB = RGB(Label16.BackColor.R, Label16.BackColor.G, Label16.BackColor.B)
+                        outline.Color = outlineColor
                         ' The text converts implicitly. A non-numeric width throws into the
                         ' exclusion message below, and classification carries on.
-                        fillSymbol.Outline.Width = TextBox1.Text
+                        outline.Width = TextBox1.Text
+                        fillSymbol.Outline = outline
                         ExRen.ExclusionClause = ExclusionValue
                         ExRen.ExclusionLabel = ExclusionText
                         ExRen.ExclusionSymbol = fillSymbol
@@ -206,7 +212,9 @@ Partial Public Class frmColorTool
                         pointMarker.Color = pcolor
                         pointMarker.Style = esriSimpleMarkerStyle.esriSMSCircle
                         pointMarker.Outline = True
-                        pointMarker.OutlineColor().RGB = RGB(Label16.BackColor.R, Label16.BackColor.G, Label16.BackColor.B)
+                        Dim outlineColor As IRgbColor = New RgbColor
+                        outlineColor.RGB = RGB(Label16.BackColor.R, Label16.BackColor.G, Label16.BackColor.B)
+                        pointMarker.OutlineColor = outlineColor
                         pointMarker.OutlineSize = TextBox1.Text
                         ExRen.ExclusionClause = ExclusionValue
                         ExRen.ExclusionLabel = ExclusionText

@@ -26,9 +26,9 @@ Partial Public Class frmColorTool
         ' The workspace is the folder part of FilePath, up to and including the last backslash. A
         ' path with no backslash gives an empty string, so IsWorkspace decides the outcome.
         Dim sTestWorkspace As String = Mid$(rLayer.FilePath, 1, InStrRev(rLayer.FilePath, "\"))
-        ' The dataset is looked up by the layer's Name, so the layer name must match the dataset
-        ' name inside that folder.
-        sDatasetName = rLayer.Name
+        ' The dataset is looked up by the file name part of FilePath, so a renamed layer still
+        ' finds it.
+        sDatasetName = Mid$(rLayer.FilePath, InStrRev(rLayer.FilePath, "\") + 1)
 
         Try
 
@@ -52,7 +52,7 @@ Partial Public Class frmColorTool
     Private Sub StandardDeviation(ByVal classes As Integer, ByVal pGFLyr As IGeoFeatureLayer, ByVal HeadingName As String)
         Dim PValues As Object
         Dim pCounts As Object
-        Dim pRenderer As ClassBreaksRenderer = Nothing
+        Dim pRenderer As ClassBreaksRenderer = New ClassBreaksRenderer
         pRenderer.Field = HeadingName
 
         Dim pUIProperties As IClassBreaksUIProperties
@@ -62,8 +62,9 @@ Partial Public Class frmColorTool
         pClassify = New StandardDeviation
         Dim pHistogram As IHistogram
         Dim pTableHistogram As ITableHistogram
-        pTableHistogram = pHistogram
+        pTableHistogram = New TableHistogram
         pHistogram = pTableHistogram
+        pTableHistogram.Table = pGFLyr
         pTableHistogram.field = HeadingName
 
         pCounts = Nothing
@@ -124,10 +125,6 @@ Partial Public Class frmColorTool
             .Name = "CTP Custom Ramp" & "-" & Me.ComboBox5.Text & Me.ComboBox6.Text & flip & type & nullv & "_" & Me.ComboBox3.Text
             .Size = (classes)
             Dim pAlgoRamp As IAlgorithmicColorRamp
-            pAlgoRamp = New AlgorithmicColorRamp
-            ' From and to colours are set to the same value below, so each two-step part is a
-            ' single flat colour band.
-            pAlgoRamp.Size = 2
             sLine = New SimpleLineSymbol
             ' TextBox1 must hold a number. This line is outside any Try, so a bad width throws out
             ' of createRamp to the caller.
@@ -137,6 +134,10 @@ Partial Public Class frmColorTool
             pRGB = New RgbColor
             Dim i As Integer
             For i = 1 To classes
+                ' A new part for each class: from and to colours are set to the same value below,
+                ' so each two-step part is a single flat colour band.
+                pAlgoRamp = New AlgorithmicColorRamp
+                pAlgoRamp.Size = 2
                 pRGB.RGB = RGB(Me.labelArray(i - 1).BackColor.R, Me.labelArray(i - 1).BackColor.G, Me.labelArray(i - 1).BackColor.B)
                 pAlgoRamp.FromColor = pRGB
                 pAlgoRamp.ToColor = pRGB
@@ -266,8 +267,6 @@ Partial Public Class frmColorTool
                 ' to the ramp. With 5 classes and 8 values the ramp has 5 parts.
                 .Size = value.Count
                 Dim pAlgoRamp As IAlgorithmicColorRamp
-                pAlgoRamp = New AlgorithmicColorRamp
-                pAlgoRamp.Size = 2
                 sLine = New SimpleLineSymbol
                 sLine.Width = Me.TextBox1.Text
                 sLine.Color.RGB = CStr(RGB(Drawing.Color.Black.R, Drawing.Color.Black.G, Drawing.Color.Black.B))
@@ -282,6 +281,8 @@ Partial Public Class frmColorTool
                         pRGB.RGB = RGB(Me.labelArray(j).BackColor.R, Me.labelArray(j).BackColor.G, Me.labelArray(j).BackColor.B)
                     Else
                         pRGB.RGB = RGB(Me.labelArray(k - 1).BackColor.R, Me.labelArray(k - 1).BackColor.G, Me.labelArray(k - 1).BackColor.B)
+                        pAlgoRamp = New AlgorithmicColorRamp
+                        pAlgoRamp.Size = 2
                         pAlgoRamp.FromColor = pRGB
                         pAlgoRamp.ToColor = pRGB
                         pAlgoRamp.CreateRamp(Created)

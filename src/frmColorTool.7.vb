@@ -703,7 +703,9 @@ Partial Public Class frmColorTool
             sr.Close()
         Catch ex As Exception
             ' Any read or conversion failure calls makeDefault and reruns this method from the
-            ' start.
+            ' start. A file that could not be opened even after makeDefault gives the defaults
+            ' that processFormSettings applies for a missing ramp name.
+            If sr Is Nothing Then processFormSettings(Nothing, 0, Nothing) : Exit Sub
             sr.Close()
             makeDefault()
             recallLastClassify()

@@ -90,9 +90,9 @@ Partial Public Class frmColorTool
                         Next
                         sDecimal = Val(Mid$(sDecimal, 1, iPrecision + 1)) + sng
                         ' A leading "1" means the sum reached 1, so the carry moves into the
-                        ' integer part and no decimals remain.
+                        ' integer part, away from zero, and no decimals remain.
                         If Mid(sDecimal, 1, 1) = "1" Then
-                            sInt = Val(sInt) + 1
+                            sInt = Val(sInt) + If(Mid(sVal, 1, 1) = "-", -1, 1)
                             sDecimal = ""
                         Else
                             ' Drops the leading "0" of "0.xx" so the result can be joined to sInt
@@ -332,6 +332,7 @@ Partial Public Class frmColorTool
             Dim dlg As CopyFrom = New CopyFrom(Me)
             dlg.ShowDialog()
             Call SetWindowLong(dlg.Handle.ToInt32, GWL_HWNDPARENT, m_app.hWnd)
+            dlg.Dispose()
         Catch ex As Exception
 
         End Try

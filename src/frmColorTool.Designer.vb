@@ -787,8 +787,7 @@ Partial Class frmColorTool
         '
         'HelpProvider1
         '
-        Me.HelpProvider1.HelpNamespace = "C:\Documents and Settings\dorvilia\My Documents\Visual Studio Projects\ColorToolPro9" & _
-            "\ColorToolHelp.chm"
+        Me.HelpProvider1.HelpNamespace = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(GetType(frmColorTool).Assembly.Location), "ColorToolHelp.chm")
         '
         'LinkLabel3
         '

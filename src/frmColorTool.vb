@@ -539,6 +539,8 @@ Partial Public Class frmColorTool
                 Next
 
             Next
+            ' A list longer than the table of contents holds a layer that was removed.
+            If j < ComboBox4.Items.Count Then validateLayers = False
 
             If validateLayers = False Then
 
@@ -579,7 +581,8 @@ Partial Public Class frmColorTool
         fl = 0
 
         Try
-            While (it > 0)
+            ' Empty maps hold no list entry, so they are passed over, also at the start.
+            While (it > 0 OrElse pMxDoc.Maps.Item(fl).LayerCount = 0)
                 currentLayerCount = pMxDoc.Maps.Item(fl).LayerCount
                 If (currentLayerCount = 0) Then
                     fl = fl + 1
@@ -589,7 +592,6 @@ Partial Public Class frmColorTool
                 ElseIf (it = currentLayerCount) Then
                     it = 0
                     fl = fl + 1
-                    Exit While
                 Else
                     ' I am done
                     Exit While

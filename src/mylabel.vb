@@ -20,7 +20,7 @@ Public Class Mylabel
   Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
     Try
       MyBase.OnPaint(e)
-      ControlPaint.DrawBorder(e.Graphics, e.ClipRectangle, Me.myBorderColor, Me.myBorderWidth, ButtonBorderStyle.Solid, Me.myBorderColor, myBorderWidth, ButtonBorderStyle.Solid, Me.myBorderColor, myBorderWidth, ButtonBorderStyle.Solid, Me.myBorderColor, myBorderWidth, ButtonBorderStyle.Solid)
+      ControlPaint.DrawBorder(e.Graphics, Me.ClientRectangle, Me.myBorderColor, Me.myBorderWidth, ButtonBorderStyle.Solid, Me.myBorderColor, myBorderWidth, ButtonBorderStyle.Solid, Me.myBorderColor, myBorderWidth, ButtonBorderStyle.Solid, Me.myBorderColor, myBorderWidth, ButtonBorderStyle.Solid)
     Catch ex As Exception
       'do nothing
     End Try
@@ -38,7 +38,9 @@ Public Class Mylabel
       Try
         Me.myBorderColor = value
         Me.myBorderWidth = borderWidth
-        Me.InvokePaint(Me, New PaintEventArgs(Me.CreateGraphics, New Rectangle(0, 0, Me.Size.Width, Me.Size.Height)))
+        Using g As Graphics = Me.CreateGraphics
+          Me.InvokePaint(Me, New PaintEventArgs(g, New Rectangle(0, 0, Me.Size.Width, Me.Size.Height)))
+        End Using
       Catch ex As Exception
         'do nothing
       End Try
@@ -69,7 +71,9 @@ Public Class Mylabel
           Me.myBorderColor = Color.FromArgb(102, 102, 102)
         End If
         Me.myBorderWidth = borderWidth
-        Me.InvokePaint(Me, New PaintEventArgs(Me.CreateGraphics, New Rectangle(0, 0, Me.Size.Width, Me.Size.Height)))
+        Using g As Graphics = Me.CreateGraphics
+          Me.InvokePaint(Me, New PaintEventArgs(g, New Rectangle(0, 0, Me.Size.Width, Me.Size.Height)))
+        End Using
       Catch ex As Exception
         'It's ok - do nothing
       End Try

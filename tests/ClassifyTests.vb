@@ -48,14 +48,7 @@ Public Class ClassifyTests
         Dim saved = File.ReadAllLines(Path.Combine(Path.GetTempPath(), "prev.ctp"))
         Assert.Equal({"Light Blue-Dark Blue (Blues)", "Flipped", "1", "0.4", "Natural Breaks (Jenks)", "1", "5", "Seq", "VALUE", "Flip Legend", "false", "none", "none", "none"}, saved)
         ' The gallery keeps the ramp in use and no longer the one the first Apply saved.
-        Dim ramps As New List(Of String)
-        Dim items = New StyleGallery().Items("Color Ramps", "", "")
-        items.Reset()
-        Dim item = items.Next()
-        While item IsNot Nothing
-            ramps.Add(item.Name)
-            item = items.Next()
-        End While
+        Dim ramps = TestData.GalleryRamps()
         Assert.Contains(flipped.ColorRamp, ramps)
         Assert.DoesNotContain(first.ColorRamp, ramps)
         ' The legend frame was fitted to the refreshed legend.
@@ -119,7 +112,7 @@ Public Class ClassifyTests
     Public Sub ACountTheNewSchemeLacksFallsBackToItsLargestAndIsFlagged()
         Dim data As New TestData
         Dim before As Integer = 0, after As Integer = 0
-        Dim count As String = "", countColour As Color, noteShown As Boolean, first As Color, icon As Image = Nothing
+        Dim count As String = "", countColour As Color, noteShown As Boolean, first As Color, icon As Image = Nothing, unrated As Boolean
         Dim dialog As New Dialog
         dialog.Then(Sub(f)
                         Dialog.Ctl(Of RadioButton)(f, "RadioButton6").Checked = True
@@ -133,6 +126,8 @@ Public Class ClassifyTests
                         after = Enumerable.Range(1, 10).Count(Function(i) Dialog.Ctl(Of Mylabel)(f, "Label" & i).Visible)
                         first = Dialog.Ctl(Of Mylabel)(f, "Label1").BackColor
                         icon = Dialog.Ctl(Of PictureBox)(f, "PictureBox1").BackgroundImage
+                        Dialog.Choose(f, "ComboBox3", "(Pastel2)")
+                        unrated = Enumerable.Range(1, 6).All(Function(i) Dialog.Ctl(Of PictureBox)(f, "PictureBox" & i).BackgroundImage Is Nothing)
                         Dialog.Click(f, "Button4")
                     End Sub).Run(TestData.App(data.Shapefile("p", "polygon", Clusters)))
         Assert.Equal(10, before)
@@ -142,6 +137,7 @@ Public Class ClassifyTests
         Assert.Equal(8, after)
         Assert.Equal(Color.FromArgb(102, 194, 165), first)
         Assert.NotNull(icon)
+        Assert.True(unrated)
     End Sub
 
     <Fact>
@@ -191,6 +187,16 @@ Public Class ClassifyTests
         Assert.Equal({"fill 240,240,240, outline 102,102,102 width 2", "fill 189,189,189, outline 102,102,102 width 2", "fill 99,99,99, outline 204,204,204 width 2"}, greys)
         Assert.Equal("fill 240,240,240, outline 211,211,211 width 2", Symbols.Describe(lightGrey.Symbol(0)))
         Assert.Equal("fill 240,240,240, outline none width 2", Symbols.Describe(CType(layer.Renderer, ClassBreaksRenderer).Symbol(0)))
+    End Sub
+
+    <Fact>
+    Public Sub ASwatchDrawsItsBorderAtItsEdgesWhenOnlyPartOfItIsRepainted()
+        Using swatch As New Mylabel With {.Size = New Size(20, 20)}, picture As New Bitmap(20, 20), g As Graphics = Graphics.FromImage(picture)
+            swatch.borderColor = Color.Red
+            GetType(Mylabel).GetMethod("OnPaint", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(swatch, {New PaintEventArgs(g, New Rectangle(5, 5, 10, 10))})
+            Assert.Equal(Color.Red.ToArgb(), picture.GetPixel(0, 10).ToArgb())
+            Assert.NotEqual(Color.Red.ToArgb(), picture.GetPixel(5, 10).ToArgb())
+        End Using
     End Sub
 
     <Fact>
@@ -257,6 +263,8 @@ Public Class ClassifyTests
         Assert.Equal(1.0, form.RoundAdv(0.96, 1))
         Assert.Equal(3.0, form.RoundAdv(2.7))
         Assert.Equal(12.0, form.RoundAdv(12))
+        Assert.Equal(-3.0, form.RoundAdv(-2.96, 1))
+        Assert.Equal(-1.0, form.RoundAdv(-0.96, 1))
         Assert.Equal("3.100", form.addzeros("3.1", 3))
         Assert.Equal(" 7.00", form.addzeros(" 7", 2))
         Assert.Equal("7", form.addzeros("7", 0))

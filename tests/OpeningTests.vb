@@ -36,6 +36,11 @@ Public Class OpeningTests
         Assert.Equal("Runs ColorTool and classifies the data", command.Message)
         Assert.Equal("gis.agency.example_ColorTool", command.Name)
         Assert.NotEqual(0, command.Bitmap)
+        ' Only ArcMap's application enables it.
+        command.OnCreate(New Object)
+        Assert.False(command.Enabled)
+        command.OnCreate(New ESRI.ArcGIS.ArcMapUI.MxApplication)
+        Assert.True(command.Enabled)
     End Sub
 
     <Fact>

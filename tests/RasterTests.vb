@@ -54,12 +54,14 @@ Public Class RasterTests
     Public Sub QuantilesAndNaturalBreaksClassifyTheGridsCells()
         Dim data As New TestData
         Dim app = TestData.App(data.Grid("q", {1, 2, 3, 4, 5, 6, Nothing}), data.Grid("n", {1, 2, 3, 20, 21, 22, 40, 41, 42}))
+        ' A layer renamed in the table of contents still finds its grid.
+        TestData.Layers(app)(1).Name = "Elevation"
         Dim dialog As New Dialog
         dialog.Then(Sub(f)
                         Dialog.Choose(f, "ComboBox2", "Quantiles")
                         Dialog.Choose(f, "ComboBox5", "3")
                         Dialog.Click(f, "Button1")
-                        Dialog.Choose(f, "ComboBox4", "n.asc")
+                        Dialog.Choose(f, "ComboBox4", "Elevation")
                         Dialog.Choose(f, "ComboBox2", "Natural Breaks (Jenks)")
                         Dialog.Choose(f, "ComboBox5", "3")
                         Dialog.Click(f, "Button10")

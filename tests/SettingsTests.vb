@@ -113,21 +113,73 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub ALayerAddedBehindTheDialogIsFoundAtApply()
+    Public Sub ALayerAddedOrRemovedBehindTheDialogIsFoundAtApply()
         Dim data As New TestData
         Dim app = TestData.App(data.Shapefile("p", "polygon", {1, 2, 3, 4, 5, 6}))
-        Dim listed As List(Of String) = Nothing
+        Dim map = CType(app.Document, MxDocument).FocusMap
+        Dim listed As List(Of String) = Nothing, afterRemoval As List(Of String) = Nothing
         Dim dialog As New Dialog
         dialog.Then(Sub(f)
-                        CType(app.Document, MxDocument).FocusMap.AddLayer(LayerFactory.FromFile(data.Shapefile("added", "point", {1, 2, 3})))
+                        map.AddLayer(LayerFactory.FromFile(data.Shapefile("added", "point", {1, 2, 3})))
                         Dialog.Click(f, "Button1")
                     End Sub) _
               .Then(Sub(f)
                         listed = Dialog.Items(Dialog.Ctl(Of ComboBox)(f, "ComboBox4"))
+                        ' The stand-in's map has no removal of its own.
+                        CType(GetType(Map).GetField("layers", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(map), List(Of ILayer)).RemoveAt(1)
+                        Dialog.Click(f, "Button1")
+                    End Sub) _
+              .Then(Sub(f)
+                        afterRemoval = Dialog.Items(Dialog.Ctl(Of ComboBox)(f, "ComboBox4"))
                         Dialog.Click(f, "Button4")
                     End Sub).Run(app)
-        Assert.Contains(dialog.Messages, Function(m) m.StartsWith("TOC Changed"))
+        Assert.Equal(2, dialog.Messages.Where(Function(m) m.StartsWith("TOC Changed")).Count())
         Assert.Equal({"p", "added"}, listed)
+        Assert.Equal({"p"}, afterRemoval)
+    End Sub
+
+    <Fact>
+    Public Sub LayersOfMapsAfterAnEmptyOneAreReadAndKeepTheirRampsInTheGallery()
+        Dim data As New TestData
+        Dim app = TestData.App()
+        Dim maps As Maps = CType(app.Document, MxDocument).Maps
+        For Each file In {data.Shapefile("a", "polygon", {1, 2, 3, 4, 5, 6}), data.Shapefile("b", "polygon", {1, 2, 3, 4, 5, 6})}
+            Dim map As New Map
+            map.AddLayer(LayerFactory.FromFile(file))
+            maps.Add(map)
+        Next
+        Dim fields As List(Of String) = Nothing
+        Dim dialog As New Dialog
+        dialog.Then(Sub(f)
+                        fields = Dialog.Items(Dialog.Ctl(Of ComboBox)(f, "ComboBox1"))
+                        Settings(f, "Quantiles", "Medium Variety (Set2)", "3")
+                        Dialog.Click(f, "Button1")
+                        Dialog.Choose(f, "ComboBox4", "b")
+                        Settings(f, "Quantiles", "Dark Variety (Set1)", "3")
+                        Dialog.Click(f, "Button10")
+                    End Sub).Run(app)
+        Assert.Equal({"VALUE", "CODE"}, fields)
+        For Each i In {1, 2}
+            Assert.Contains(CType(CType(maps(i).Layer(0), IGeoFeatureLayer).Renderer, ClassBreaksRenderer).ColorRamp, TestData.GalleryRamps())
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub LastSettingsThatCanNeitherBeReadNorWrittenGiveTheDefaults()
+        Dim data As New TestData
+        Dim settings As String = Path.Combine(Path.GetTempPath(), "prev.ctp")
+        Directory.CreateDirectory(settings)
+        Dim scheme As String = Nothing
+        Try
+            Dim dialog As New Dialog
+            dialog.Then(Sub(f)
+                            scheme = Dialog.Ctl(Of ComboBox)(f, "ComboBox3").Text
+                            Dialog.Click(f, "Button4")
+                        End Sub).Run(TestData.App(data.Grid("grid", {1, 2, 3, 4, 5, 6})))
+        Finally
+            Directory.Delete(settings)
+        End Try
+        Assert.Equal("Light Blue-Dark Blue (Blues)", scheme)
     End Sub
 
     <Fact>

@@ -68,6 +68,19 @@ Public Class TestData
         Return Enumerable.Range(0, map.LayerCount).Select(Function(i) map.Layer(i)).ToList()
     End Function
 
+    ''' <summary>The names of the style gallery's colour ramps.</summary>
+    Public Shared Function GalleryRamps() As List(Of String)
+        Dim ramps As New List(Of String)
+        Dim items = New ESRI.ArcGIS.Display.StyleGallery().Items("Color Ramps", "", "")
+        items.Reset()
+        Dim item = items.Next()
+        While item IsNot Nothing
+            ramps.Add(item.Name)
+            item = items.Next()
+        End While
+        Return ramps
+    End Function
+
     ''' <summary>Removes the settings files ColorTool keeps in the temp folder.</summary>
     Public Shared Sub ForgetSettings()
         For Each f In {"prev.ctp", "unique.ctp"}
