@@ -123,7 +123,7 @@ Partial Public Class ColorTool9
         frmcolortool.mapplication = m_app
         ' ShowDialog blocks until the user closes the form.
         frmcolortool.ShowDialog()
-        SetWindowLong(frmcolortool.Handle.ToInt32, -8, m_app.hWnd)
+        SetWindowLong(frmcolortool.Handle.ToInt32, GWL_HWNDPARENT, m_app.hWnd)
         frmcolortool.Dispose()
     End Sub
 

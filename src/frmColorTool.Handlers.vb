@@ -327,7 +327,7 @@ Partial Public Class frmColorTool
         End Try
     End Sub
 
-    Private Sub Button2_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click    'copy from
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click    'copy from
         Try
             Dim dlg As CopyFrom = New CopyFrom(Me)
             dlg.ShowDialog()

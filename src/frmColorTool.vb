@@ -146,14 +146,14 @@ Partial Public Class frmColorTool
     Private Function AddLayerChooseBox() As Boolean
         Try
             '--- Find and execute the Add Layer Dialog Button on the toolbar
-            Dim Addgc As ICommandItem
+            Dim addDataCommand As ICommandItem
             Dim tUID As New esriSystem.UIDClass
 
             ' The command is found by its UID; if it is not found, Execute fails inside the Try
             ' and nothing happens. This function never sets its result, so it returns False.
             tUID.Value = ("esriCore.AddDataCommand")
-            Addgc = m_app.Document.CommandBars.Find(tUID, False, False)
-            Addgc.Execute()
+            addDataCommand = m_app.Document.CommandBars.Find(tUID, False, False)
+            addDataCommand.Execute()
 
         Catch ex As Exception
 
@@ -205,7 +205,6 @@ Partial Public Class frmColorTool
 
         Try
             Dim w As Integer = 1
-            Dim copyCount As Integer = 2
             Dim i, z, j As Integer
 
 
@@ -225,7 +224,6 @@ Partial Public Class frmColorTool
 
                             If pMxDoc.Maps.Item(i).Layer(j).Name = pMxDoc.Maps.Item(z).Layer(w).Name Then
                                 pMxDoc.Maps.Item(z).Layer(w).Name = pMxDoc.Maps.Item(z).Layer(w).Name & " "
-                                copyCount = copyCount + 1
 
                             End If
 
@@ -306,11 +304,10 @@ Partial Public Class frmColorTool
 
         Dim colorCount, j As Integer
 
-        Dim sep2 As String = ","
+        Dim separator As String = ","
         ' Has slots 0 to 35 but only 0 to 34 are filled; adding a scheme means changing the loop
         ' bound too.
-        Dim lookslike(35) As String
-        Dim colorList(2)() As String
+        Dim schemes(35) As String
         Dim s() As String
 
         Try
@@ -318,45 +315,45 @@ Partial Public Class frmColorTool
             ' comma because of the Split below, and the type must be qual, div or seq for
             ' addcolors to list it. Example: "Brown-Green (BrBG),div,10" gives the name
             ' "Brown-Green (BrBG)", the type div and 10.
-            lookslike(0) = "(Accent),qual,8"
-            lookslike(1) = "Light Blue-Dark Blue (Blues),seq,9"
-            lookslike(2) = "Brown-Green (BrBG),div,10"
-            lookslike(3) = "Blue-Green (BuGn),seq,9"
-            lookslike(4) = "Blue-Purple (BuPu),seq,9"
-            lookslike(5) = "Various Dark (Dark2),qual,8"
-            lookslike(6) = "Green-Blue (GnBu),seq,9"
-            lookslike(7) = "Light Green-Dark Green (Greens),seq,9"
-            lookslike(8) = "Light Grey-Dark Grey (Greys),seq,9"
-            lookslike(9) = "Light Orange-Dark Orange (Oranges),seq,9"
-            lookslike(10) = "Orange-Red (OrRd),seq,9"
-            lookslike(11) = "Blues-Greens-Reds-Oranges (Paired),qual,10"
-            lookslike(12) = "(Pastel1),qual,9"
-            lookslike(13) = "(Pastel2),qual,8"
-            lookslike(14) = "Pink-Yellow-Green (PiYG),div,10"
-            lookslike(15) = "Purple-Green (PRGn),div,10"
-            lookslike(16) = "Purple-Blue (PuBu),seq,9"
-            lookslike(17) = "Purple-Blue-Green (PuBuGn),seq,9"
-            lookslike(18) = "Purple-Orange (PuOr),div,10"
-            lookslike(19) = "Purple-Red (PuRd),seq,9"
-            lookslike(20) = "Light Purple-Dark Purple (Purples),seq,9"
-            lookslike(21) = "Red-Blue (RdBu),div,10"
-            lookslike(22) = "Red-Grey (RdGy),div,10"
-            lookslike(23) = "Red-Purple (RdPu),seq,9"
-            lookslike(24) = "Light Red-Dark Red (Reds),seq,9"
-            lookslike(25) = "Red-Yellow-Blue (RdYlBu),div,10"
-            lookslike(26) = "Red-Yellow-Green (RdYlGn),div,10"
-            lookslike(27) = "Dark Variety (Set1),qual,9"
-            lookslike(28) = "Medium Variety (Set2),qual,8"
-            lookslike(29) = "Light Variety (Set3),qual,10"
-            lookslike(30) = "Red-Yellow-Blue (Spectral),div,10"
-            lookslike(31) = "Yellow-Green (YlGn),seq,9"
-            lookslike(32) = "Yellow-Green-Blue (YlGnBu),seq,9"
-            lookslike(33) = "Yellow-Orange-Brown (YlOrBr),seq,9"
-            lookslike(34) = "Yellow-Orange-Red (YlOrRd),seq,9"
+            schemes(0) = "(Accent),qual,8"
+            schemes(1) = "Light Blue-Dark Blue (Blues),seq,9"
+            schemes(2) = "Brown-Green (BrBG),div,10"
+            schemes(3) = "Blue-Green (BuGn),seq,9"
+            schemes(4) = "Blue-Purple (BuPu),seq,9"
+            schemes(5) = "Various Dark (Dark2),qual,8"
+            schemes(6) = "Green-Blue (GnBu),seq,9"
+            schemes(7) = "Light Green-Dark Green (Greens),seq,9"
+            schemes(8) = "Light Grey-Dark Grey (Greys),seq,9"
+            schemes(9) = "Light Orange-Dark Orange (Oranges),seq,9"
+            schemes(10) = "Orange-Red (OrRd),seq,9"
+            schemes(11) = "Blues-Greens-Reds-Oranges (Paired),qual,10"
+            schemes(12) = "(Pastel1),qual,9"
+            schemes(13) = "(Pastel2),qual,8"
+            schemes(14) = "Pink-Yellow-Green (PiYG),div,10"
+            schemes(15) = "Purple-Green (PRGn),div,10"
+            schemes(16) = "Purple-Blue (PuBu),seq,9"
+            schemes(17) = "Purple-Blue-Green (PuBuGn),seq,9"
+            schemes(18) = "Purple-Orange (PuOr),div,10"
+            schemes(19) = "Purple-Red (PuRd),seq,9"
+            schemes(20) = "Light Purple-Dark Purple (Purples),seq,9"
+            schemes(21) = "Red-Blue (RdBu),div,10"
+            schemes(22) = "Red-Grey (RdGy),div,10"
+            schemes(23) = "Red-Purple (RdPu),seq,9"
+            schemes(24) = "Light Red-Dark Red (Reds),seq,9"
+            schemes(25) = "Red-Yellow-Blue (RdYlBu),div,10"
+            schemes(26) = "Red-Yellow-Green (RdYlGn),div,10"
+            schemes(27) = "Dark Variety (Set1),qual,9"
+            schemes(28) = "Medium Variety (Set2),qual,8"
+            schemes(29) = "Light Variety (Set3),qual,10"
+            schemes(30) = "Red-Yellow-Blue (Spectral),div,10"
+            schemes(31) = "Yellow-Green (YlGn),seq,9"
+            schemes(32) = "Yellow-Green-Blue (YlGnBu),seq,9"
+            schemes(33) = "Yellow-Orange-Brown (YlOrBr),seq,9"
+            schemes(34) = "Yellow-Orange-Red (YlOrRd),seq,9"
 
             '--- Add the color name, color type, and number of colors into the respective arrays
             For j = 0 To 34
-                s = Split(lookslike(j), sep2)
+                s = Split(schemes(j), separator)
                 colornames(colorCount) = s(0)
                 colortypes(colorCount) = s(1)
                 colornum(colorCount) = CInt(s(2))
@@ -382,14 +379,11 @@ Partial Public Class frmColorTool
     Private Sub saveCurrent()
         '--- This occurs when the user selects "Run From Map," so that it reloads the current settings when the form is called next
 
-        Dim err As String = ""
         Dim red0, grn0, blu0 As Integer
 
-        Dim sep2 As String = ","
         ' If ComboBox9 has no selection this initial text is written as the legend code.
-        Dim fl As String = "saving.hi"
+        Dim outlineCode As String = "saving.hi"
 
-        Dim j As Integer = 0
 
         Try
             '--- Use the prev.ctp file to rerun the same colors from the previous execution
@@ -407,23 +401,23 @@ Partial Public Class frmColorTool
             '--- Save the values associated with the legend colors
             Select Case ComboBox9.SelectedIndex
                 Case 0
-                    fl = "1"
+                    outlineCode = "1"
                 Case 1
-                    fl = "2"
+                    outlineCode = "2"
                 Case 2
-                    fl = "8"
+                    outlineCode = "8"
                 Case 3
-                    fl = "4"
+                    outlineCode = "4"
                 Case 4
-                    fl = "3"
+                    outlineCode = "3"
                     red0 = Label16.BackColor.R
                     grn0 = Label16.BackColor.G
                     blu0 = Label16.BackColor.B
             End Select
 
 
-            sw.WriteLine(fl)
-            If fl = "3" Then
+            sw.WriteLine(outlineCode)
+            If outlineCode = "3" Then
                 sw.WriteLine(red0)
                 sw.WriteLine(grn0)
                 sw.WriteLine(blu0)
@@ -458,8 +452,7 @@ Partial Public Class frmColorTool
 
             sw.Close()
         Catch ex As Exception
-            ' The error text is only kept in err and is not shown to the user.
-            err = ex.Message
+            ' A failure to save is not shown to the user.
         End Try
 
     End Sub
@@ -575,23 +568,23 @@ Partial Public Class frmColorTool
         '--- obtain the index of the layer group as well as the layer name
         ' send the number of layers in each group to reel it in and obtain the group and name from the index of comboBox4
         Dim pMxDoc As IMxDocument = CType(m_app.Document, IMxDocument)
-        Dim currentLayerCount, fl, it As Integer
+        Dim currentLayerCount, mapIndex, layerIndex As Integer
 
-        it = ComboBox4.SelectedIndex
-        fl = 0
+        layerIndex = ComboBox4.SelectedIndex
+        mapIndex = 0
 
         Try
             ' Empty maps hold no list entry, so they are passed over, also at the start.
-            While (it > 0 OrElse pMxDoc.Maps.Item(fl).LayerCount = 0)
-                currentLayerCount = pMxDoc.Maps.Item(fl).LayerCount
+            While (layerIndex > 0 OrElse pMxDoc.Maps.Item(mapIndex).LayerCount = 0)
+                currentLayerCount = pMxDoc.Maps.Item(mapIndex).LayerCount
                 If (currentLayerCount = 0) Then
-                    fl = fl + 1
-                ElseIf (it > currentLayerCount) Then
-                    it = it - currentLayerCount
-                    fl = fl + 1
-                ElseIf (it = currentLayerCount) Then
-                    it = 0
-                    fl = fl + 1
+                    mapIndex = mapIndex + 1
+                ElseIf (layerIndex > currentLayerCount) Then
+                    layerIndex = layerIndex - currentLayerCount
+                    mapIndex = mapIndex + 1
+                ElseIf (layerIndex = currentLayerCount) Then
+                    layerIndex = 0
+                    mapIndex = mapIndex + 1
                 Else
                     ' I am done
                     Exit While
@@ -600,8 +593,8 @@ Partial Public Class frmColorTool
 
             End While
 
-            frame = fl
-            item = it
+            frame = mapIndex
+            item = layerIndex
         Catch ex As Exception
 
         End Try
@@ -767,7 +760,7 @@ Partial Public Class frmColorTool
         '--- Add the available color ramp names to the colors combobox
         ' type indicates which colors to add
 
-        Dim ijk As Integer = 0
+        Dim i As Integer = 0
         '---- After the list of colors is updated to only include those of 1 type
         ' will attempt to search the list for the previous selection.
         Dim rememberedtext As String = ComboBox3.Text
@@ -779,30 +772,30 @@ Partial Public Class frmColorTool
             Select Case type
 
                 Case "all"
-                    For ijk = 0 To numcolors - 1
-                        ComboBox3.Items.Add(colornames(ijk))
-                    Next ijk
+                    For i = 0 To numcolors - 1
+                        ComboBox3.Items.Add(colornames(i))
+                    Next i
 
                 Case "qual"
-                    For ijk = 0 To numcolors - 1
-                        If colortypes(ijk) = "qual" Then
-                            ComboBox3.Items.Add(colornames(ijk))
+                    For i = 0 To numcolors - 1
+                        If colortypes(i) = "qual" Then
+                            ComboBox3.Items.Add(colornames(i))
                         End If
-                    Next ijk
+                    Next i
 
                 Case "div"
-                    For ijk = 0 To numcolors - 1
-                        If colortypes(ijk) = "div" Then
-                            ComboBox3.Items.Add(colornames(ijk))
+                    For i = 0 To numcolors - 1
+                        If colortypes(i) = "div" Then
+                            ComboBox3.Items.Add(colornames(i))
                         End If
-                    Next ijk
+                    Next i
 
                 Case "seq"
-                    For ijk = 0 To numcolors - 1
-                        If colortypes(ijk) = "seq" Then
-                            ComboBox3.Items.Add(colornames(ijk))
+                    For i = 0 To numcolors - 1
+                        If colortypes(i) = "seq" Then
+                            ComboBox3.Items.Add(colornames(i))
                         End If
-                    Next ijk
+                    Next i
 
             End Select
 
