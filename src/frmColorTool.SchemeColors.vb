@@ -35,15 +35,6 @@ Partial Public Class frmColorTool
         ' new scheme and part of the old one. Each colorN array needs room for index N-1, or the
         ' first write past its end stops the scheme there.
         Try
-            Dim sloc As String = ""
-            Dim hascomponents As Boolean
-            Dim count As String = "hi"
-            Dim sep As String = ","
-            hascomponents = False
-            Dim swatchid As Integer = 0
-
-            Dim codes(,) As String
-            codes = New String(12, 10) {}
             ' colorName has to equal one of the Case labels below. A name that matches none of
             ' them writes no slot and does not call groupBoxSetup, so the previous scheme's lists
             ' stay as they were.

@@ -61,9 +61,6 @@ Partial Public Class frmColorTool
     ''' matches no Case and changes nothing.
     ''' </summary>
     Public Sub splitcolors(ByVal num As String)
-        Dim blue, green As Integer
-        Dim colorName As String
-        Dim red As Integer
         Dim delim As String = ","
         ' Eleven slots (0 to 10), so every count up to 10 fits by index.
         Dim colors(10) As System.Drawing.Color
@@ -78,10 +75,6 @@ Partial Public Class frmColorTool
                     ' update and leaves every swatch unchanged.
                     For idx = 0 To 2
                         parts3 = Split(color3(idx), delim)
-                        colorName = parts3(0)
-                        red = CInt(parts3(1))
-                        green = CInt(parts3(2))
-                        blue = CInt(parts3(3))
                         ' Parts 1 to 3 must be whole numbers from 0 to 255. Otherwise CInt or
                         ' FromArgb throws and the Catch swallows it.
                         colors(idx) = System.Drawing.Color.FromArgb(CInt(parts3(1)), CInt(parts3(2)), CInt(parts3(3)))
@@ -92,10 +85,6 @@ Partial Public Class frmColorTool
                 Case 4
                     For idx = 0 To 3
                         parts4 = Split(color4(idx), delim)
-                        colorName = parts4(0)
-                        red = CInt(parts4(1))
-                        green = CInt(parts4(2))
-                        blue = CInt(parts4(3))
                         colors(idx) = System.Drawing.Color.FromArgb(CInt(parts4(1)), CInt(parts4(2)), CInt(parts4(3)))
                     Next
                     Label1.BackColor = colors(0)
@@ -105,10 +94,6 @@ Partial Public Class frmColorTool
                 Case 5
                     For idx = 0 To 4
                         parts5 = Split(color5(idx), delim)
-                        colorName = parts5(0)
-                        red = CInt(parts5(1))
-                        green = CInt(parts5(2))
-                        blue = CInt(parts5(3))
                         colors(idx) = System.Drawing.Color.FromArgb(CInt(parts5(1)), CInt(parts5(2)), CInt(parts5(3)))
                     Next
                     Label1.BackColor = colors(0)
@@ -119,10 +104,6 @@ Partial Public Class frmColorTool
                 Case 6
                     For idx = 0 To 5
                         parts6 = Split(color6(idx), delim)
-                        colorName = parts6(0)
-                        red = CInt(parts6(1))
-                        green = CInt(parts6(2))
-                        blue = CInt(parts6(3))
                         colors(idx) = System.Drawing.Color.FromArgb(CInt(parts6(1)), CInt(parts6(2)), CInt(parts6(3)))
                     Next
                     Label1.BackColor = colors(0)
@@ -134,10 +115,6 @@ Partial Public Class frmColorTool
                 Case 7
                     For idx = 0 To 6
                         parts7 = Split(color7(idx), delim)
-                        colorName = parts7(0)
-                        red = CInt(parts7(1))
-                        green = CInt(parts7(2))
-                        blue = CInt(parts7(3))
                         colors(idx) = System.Drawing.Color.FromArgb(CInt(parts7(1)), CInt(parts7(2)), CInt(parts7(3)))
                     Next
                     Label1.BackColor = colors(0)
@@ -150,10 +127,6 @@ Partial Public Class frmColorTool
                 Case 8
                     For idx = 0 To 7
                         parts8 = Split(color8(idx), delim)
-                        colorName = parts8(0)
-                        red = CInt(parts8(1))
-                        green = CInt(parts8(2))
-                        blue = CInt(parts8(3))
                         colors(idx) = System.Drawing.Color.FromArgb(CInt(parts8(1)), CInt(parts8(2)), CInt(parts8(3)))
                     Next
                     Label1.BackColor = colors(0)
@@ -167,10 +140,6 @@ Partial Public Class frmColorTool
                 Case 9
                     For idx = 0 To 8
                         parts9 = Split(color9(idx), delim)
-                        colorName = parts9(0)
-                        red = CInt(parts9(1))
-                        green = CInt(parts9(2))
-                        blue = CInt(parts9(3))
                         colors(idx) = System.Drawing.Color.FromArgb(CInt(parts9(1)), CInt(parts9(2)), CInt(parts9(3)))
                     Next
                     Label1.BackColor = colors(0)
@@ -185,10 +154,6 @@ Partial Public Class frmColorTool
                 Case 10
                     For idx = 0 To 9
                         parts10 = Split(color10(idx), delim)
-                        colorName = parts10(0)
-                        red = CInt(parts10(1))
-                        green = CInt(parts10(2))
-                        blue = CInt(parts10(3))
                         colors(idx) = System.Drawing.Color.FromArgb(CInt(parts10(1)), CInt(parts10(2)), CInt(parts10(3)))
                     Next
                     Label1.BackColor = colors(0)
