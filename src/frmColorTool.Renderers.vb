@@ -36,32 +36,31 @@ Partial Public Class frmColorTool
         'this sub cycles through every open map and adds the current color ramp to the ramp arrays
         Dim lyr As Integer
         Dim mapIdx As Integer
-        Dim m_mxDocument As IMxDocument
-        m_mxDocument = m_app.Document
-        Dim pFrame As Integer
-        Dim pLayer As Integer
-        ' pFrame and pLayer are then used as the map index and the layer index.
-        GetMyFrame(pFrame, pLayer)
+        Dim pMxDoc As IMxDocument
+        pMxDoc = m_app.Document
+        Dim selectedMap As Integer
+        Dim selectedLayer As Integer
+        GetMyFrame(selectedMap, selectedLayer)
         Dim pMap As IMap
-        pMap = m_mxDocument.Maps.Item(pFrame)
-        Dim pLayerr As ILayer
+        pMap = pMxDoc.Maps.Item(selectedMap)
+        Dim pLayer As ILayer
 
         ' VB sizes the array by its upper bound, so it holds ComboBox4.Items.Count + 1 slots.
         ' Slots run on across the maps in ComboBox4's order: a map's layers start at first.
         Dim ramps(ComboBox4.Items.Count) As String
         Dim first As Integer = 0
         Try
-            pLayerr = pMap.Layer(pLayer)
+            pLayer = pMap.Layer(selectedLayer)
             'this part determines which kind of layer the user selects and which kind of renderer
             'the user wants and accordingly classifies the data
-            If TypeOf pLayerr Is FeatureLayer Then
+            If TypeOf pLayer Is FeatureLayer Then
                 ' Cache the layer.
                 Dim pFeatLayer As IGeoFeatureLayer
-                pFeatLayer = pMap.Layer(pLayer)
+                pFeatLayer = pMap.Layer(selectedLayer)
                 FeatureCBR(classes, pFeatLayer, HeaderName, ExclusionValue, ExclusionText, pcolor)
-            ElseIf TypeOf pLayerr Is RasterLayer Then
+            ElseIf TypeOf pLayer Is RasterLayer Then
                 Dim pRasLyr As IRasterLayer
-                pRasLyr = pMap.Layer(pLayer)
+                pRasLyr = pMap.Layer(selectedLayer)
                 ' rasterClassify sets its class count to ComboBox5.SelectedIndex + 3. This ramp
                 ' has enough colours only if item i of ComboBox5 reads i + 3, e.g. index 2 must
                 ' read "5".
@@ -73,8 +72,8 @@ Partial Public Class frmColorTool
         End Try
 
         Try
-            For mapIdx = 0 To m_mxDocument.Maps.Count - 1
-                pMap = m_mxDocument.Maps.Item(mapIdx)
+            For mapIdx = 0 To pMxDoc.Maps.Count - 1
+                pMap = pMxDoc.Maps.Item(mapIdx)
                 For lyr = 0 To pMap.LayerCount - 1
                     Try
                         'this part finds the correct ramp in the toolbox for each kind of layer and renderer
@@ -105,7 +104,7 @@ Partial Public Class frmColorTool
                                 Dim pRasRenderer As IRasterRenderer
                                 Dim pRasClassRen As IRasterClassifyColorRampRenderer
                                 Dim pRasClassUIProps As IRasterClassifyUIProperties
-                                Dim pRasStretchUIProps As IRasterStretchColorRampRenderer
+                                Dim pRasStretchRen As IRasterStretchColorRampRenderer
                                 Dim pRasColorRampProps As IRasterRendererColorRamp
                                 pRasLayer = pMap.Layer(lyr)
                                 If Not pRasLayer.Renderer Is Nothing Then
@@ -115,8 +114,8 @@ Partial Public Class frmColorTool
                                         pRasClassUIProps = pRasClassRen
                                         ramps(first + lyr) = pRasClassUIProps.ColorRamp
                                     ElseIf TypeOf pRasRenderer Is IRasterStretchColorRampRenderer Then
-                                        pRasStretchUIProps = pRasRenderer
-                                        pRasColorRampProps = pRasStretchUIProps
+                                        pRasStretchRen = pRasRenderer
+                                        pRasColorRampProps = pRasStretchRen
                                         ramps(first + lyr) = pRasColorRampProps.ColorRamp.Name
                                     ElseIf TypeOf pRasRenderer Is IRasterUniqueValueRenderer Then
                                     End If
@@ -138,16 +137,14 @@ Partial Public Class frmColorTool
             ' This runs only after every map has been scanned, so it receives every ramp name
             ' gathered.
             removeOldRamps(ramps)
-            m_mxDocument.UpdateContents()
-            m_mxDocument.ActiveView.Refresh()
+            pMxDoc.UpdateContents()
+            pMxDoc.ActiveView.Refresh()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Sub FeatureCBR(ByVal classes As Integer, ByVal pGFLyr As IGeoFeatureLayer, ByVal HeadingName As String, ByVal ExclusionValue As String, ByVal ExclusionText As String, ByVal pcolor As IRgbColor)
-        Dim shpType As String = CType(pGFLyr.DisplayFeatureClass.ShapeType, ESRI.ArcGIS.Geometry.esriGeometryType).ToString
-        Dim m_mxDocument As IMxDocument
-        m_mxDocument = m_app.Document
+        Dim shpType As String = pGFLyr.DisplayFeatureClass.ShapeType.ToString
         Dim classify As IClassifyGEN = Nothing
         Try
             ' SelectedIndex maps 0 to quantile, 1 to equal interval, 2 to natural breaks, 3 to
@@ -170,7 +167,7 @@ Partial Public Class frmColorTool
             Dim boundryClassBreaksRenderer As IClassBreaksRenderer = New ClassBreaksRenderer
             boundryClassBreaksRenderer.BreakCount = classes
 
-            Dim crampp As IMultiPartColorRamp
+            Dim ramp As IMultiPartColorRamp
 
             Dim ExRen As IDataExclusion = Nothing
             Try
@@ -241,13 +238,13 @@ Partial Public Class frmColorTool
             Dim pHist As IHistogram = pTableHist
 
 
-            Dim unused As Object = Nothing
+            Dim frequencies As Object = Nothing
             Dim values As Object = Nothing
             Try
                 ' Create and set the histogram and the data values for the feature's shape field.
-                pHist.GetHistogram(values, unused)
+                pHist.GetHistogram(values, frequencies)
                 'the classify command is performed here
-                classify.Classify(values, unused, classes)
+                classify.Classify(values, frequencies, classes)
 
                 'Assign the breaks to the renderer
                 boundryClassBreaksRenderer.MinimumBreak = classify.ClassBreaks(0)
@@ -287,9 +284,6 @@ Partial Public Class frmColorTool
             boundryBreakInfosLegend = boundryClassBreaksRenderer
             boundryBreakInfosLegend.SymbolsAreGraduated = True
 
-            Dim boundryLegend As IClassBreaksRenderer
-            boundryLegend = boundryClassBreaksRenderer
-            Dim dataType As String = ""
             Dim decimalPlace As Integer = Convert.ToInt32(ComboBox6.Text)
             Dim m As Integer = 0
             'this portion recalculates labels for each class so the labels are accurate
@@ -297,64 +291,61 @@ Partial Public Class frmColorTool
             For m = 0 To classes - 1
                 ' ClassBreaks holds classes + 1 values with the minimum at index 0. So 5 classes
                 ' give 6 breaks, and Break(m) takes ClassBreaks(m + 1).
-                boundryLegend.Break(m) = classify.ClassBreaks(m + 1)
-                dataType = dataType & Str(boundryLegend.break(m))
+                boundryClassBreaksRenderer.Break(m) = classify.ClassBreaks(m + 1)
             Next
-            boundryLegend.Field = ComboBox1.Text
-            Dim units As String = ""
+            boundryClassBreaksRenderer.Field = ComboBox1.Text
             Dim nextClassLowerValue As String
             Dim thisClassUpperValue As String
-            Dim adder As Double = RoundAdv(boundryLegend.MinimumBreak, decimalPlace)
-            Dim tempString As Double = RoundAdv(boundryLegend.break(0), decimalPlace)
+            Dim lowerBound As Double = RoundAdv(boundryClassBreaksRenderer.MinimumBreak, decimalPlace)
+            Dim upperBound As Double = RoundAdv(boundryClassBreaksRenderer.break(0), decimalPlace)
             Dim factor As Double = 1.0#
             ' Str gives a non-negative number a leading space and no leading zero, e.g. Str(0.5)
             ' is " .5". Inserting at index 1 turns that into " 0.5". Negative fractions such as
             ' "-.5" don't match and keep their form.
-            If InStr(Str(adder), " .") > 0 Then
-                nextClassLowerValue = addzeros(Str(adder).Insert(1, "0"), decimalPlace) & units
+            If InStr(Str(lowerBound), " .") > 0 Then
+                nextClassLowerValue = addzeros(Str(lowerBound).Insert(1, "0"), decimalPlace)
             Else
-                nextClassLowerValue = addzeros(Str(adder), decimalPlace) & units
+                nextClassLowerValue = addzeros(Str(lowerBound), decimalPlace)
             End If
-            If InStr(Str(tempString), " .") > 0 Then
-                thisClassUpperValue = addzeros(Str(tempString).Insert(1, "0"), decimalPlace) & units
+            If InStr(Str(upperBound), " .") > 0 Then
+                thisClassUpperValue = addzeros(Str(upperBound).Insert(1, "0"), decimalPlace)
             Else
-                thisClassUpperValue = addzeros(Str(tempString), decimalPlace) & units
+                thisClassUpperValue = addzeros(Str(upperBound), decimalPlace)
             End If
 
 
-            boundryLegend.Label(0) = nextClassLowerValue & " -" & thisClassUpperValue
+            boundryClassBreaksRenderer.Label(0) = nextClassLowerValue & " -" & thisClassUpperValue
             boundryBreakInfos.Lowbreak(0) = classify.ClassBreaks(0)
             For m = 0 To classes - 2
-                adder = RoundAdv(boundryLegend.break(m), decimalPlace) 'adds tiny difference to next label to make it uniform.
-                tempString = RoundAdv(boundryLegend.break(m + 1), decimalPlace)
+                lowerBound = RoundAdv(boundryClassBreaksRenderer.break(m), decimalPlace) 'adds tiny difference to next label to make it uniform.
+                upperBound = RoundAdv(boundryClassBreaksRenderer.break(m + 1), decimalPlace)
                 'this part finds the number of decimal places to shift for the rounding
-                Dim numberOfDecimalPlaces As Integer = decimalPlace
                 Dim i As Integer
                 ' This builds factor = 10 ^ -decimalPlace. With 2 places the step is 0.01, so a
                 ' class ending at 1.25 is followed by one labelled from 1.26. With 0 places the
                 ' step is 1.
-                For i = 0 To numberOfDecimalPlaces - 1
+                For i = 0 To decimalPlace - 1
                     factor *= 0.1
                 Next
-                adder += factor
+                lowerBound += factor
                 'based on the user's selection in the second combobox of how many decimal places to display,
                 'addzeros adds a zero if the value has too few decimal places
-                If InStr(Str(adder), " .") > 0 Then
-                    nextClassLowerValue = addzeros(Str(adder).Insert(1, "0"), decimalPlace) & units
+                If InStr(Str(lowerBound), " .") > 0 Then
+                    nextClassLowerValue = addzeros(Str(lowerBound).Insert(1, "0"), decimalPlace)
                 Else
-                    nextClassLowerValue = addzeros(Str(adder), decimalPlace) & units
+                    nextClassLowerValue = addzeros(Str(lowerBound), decimalPlace)
                 End If
-                If InStr(Str(tempString), " .") > 0 Then
-                    thisClassUpperValue = addzeros(Str(tempString).Insert(1, "0"), decimalPlace) & units
+                If InStr(Str(upperBound), " .") > 0 Then
+                    thisClassUpperValue = addzeros(Str(upperBound).Insert(1, "0"), decimalPlace)
                 Else
-                    thisClassUpperValue = addzeros(Str(tempString), decimalPlace) & units
+                    thisClassUpperValue = addzeros(Str(upperBound), decimalPlace)
                 End If
 
-                boundryLegend.Label(m + 1) = nextClassLowerValue & " -" & thisClassUpperValue
+                boundryClassBreaksRenderer.Label(m + 1) = nextClassLowerValue & " -" & thisClassUpperValue
 
                 ' The low break stays the unrounded upper break of the previous class. The added
                 ' step changes only the label text.
-                boundryBreakInfos.LowBreak(m + 1) = boundryLegend.break(m)
+                boundryBreakInfos.LowBreak(m + 1) = boundryClassBreaksRenderer.break(m)
                 ' factor must go back to 1 here because the loop above multiplies it in place.
                 ' Without the reset, each later class would get a smaller step.
                 factor = 1.0#
@@ -365,36 +356,32 @@ Partial Public Class frmColorTool
                 'it also means the box needs to be Sorted
                 'The above resetting of the labels works correctly if NOT flipped
 
-                boundryLegend.SortClassesAscending = False
+                boundryClassBreaksRenderer.SortClassesAscending = False
 
                 ' Create an arraay of label and break values.
-                Dim LabelArrayList As IArray = New ESRI.ArcGIS.esriSystem.ArrayClass
-                Dim ArrayList As IArray = New ESRI.ArcGIS.esriSystem.ArrayClass
+                Dim lowBreaks As IArray = New ESRI.ArcGIS.esriSystem.ArrayClass
+                Dim labels As IArray = New ESRI.ArcGIS.esriSystem.ArrayClass
                 Dim i As Integer
 
-                ' LabelArrayList collects the low breaks and ArrayList the labels. Both are
-                ' written back end to end, so labels A, B, C become C, B, A. The Break values keep
-                ' their order.
+                ' The low breaks and the labels are both written back end to end, so labels A, B, C
+                ' become C, B, A. The Break values keep their order.
                 For i = 0 To classes - 1
-                    LabelArrayList.Add(boundryBreakInfos.LowBreak(i))
-                    ArrayList.Add(boundryLegend.Label(i))
+                    lowBreaks.Add(boundryBreakInfos.LowBreak(i))
+                    labels.Add(boundryClassBreaksRenderer.Label(i))
                 Next
 
                 ' Refill renderer's values using array order
                 For m = 0 To classes - 1
-                    boundryBreakInfos.LowBreak(m) = LabelArrayList.Element(LabelArrayList.Count - m - 1)
+                    boundryBreakInfos.LowBreak(m) = lowBreaks.Element(lowBreaks.Count - m - 1)
 
-                    boundryLegend.Label(m) = ArrayList.Element(ArrayList.Count - m - 1)
+                    boundryClassBreaksRenderer.Label(m) = labels.Element(labels.Count - m - 1)
                 Next
 
             End If
 
-            'removes all references to the boundryLEgend interface
-            boundryLegend = Nothing
-
             ' try creating the ramp, if it fails, you can't make the classes you desire
             Try
-                crampp = createRamp(classes, boundryClassBreaksRenderer, shpType)
+                ramp = createRamp(classes, boundryClassBreaksRenderer, shpType)
             Catch ex As Exception
                 ' Each retry lowers the class-count selection by one and recurses until a ramp can
                 ' be built or the user cancels. The lowered choice stays selected afterwards.
@@ -410,7 +397,7 @@ Partial Public Class frmColorTool
             End Try
 
             ' Set the color ramp.
-            boundryBreakInfos.ColorRamp = crampp.Name
+            boundryBreakInfos.ColorRamp = ramp.Name
             ' Set the renderer for the active geo layer.
             pGFLyr.Renderer = boundryClassBreaksRenderer
             ' Set the legend heading name.
@@ -425,7 +412,7 @@ Partial Public Class frmColorTool
             Dim unique As New ESRI.ArcGIS.esriSystem.ArrayClass
             Dim uniqueValues As New ESRI.ArcGIS.esriSystem.ArrayClass
             Dim textLine As String = "nothing"
-            Dim umrd As IMultiPartColorRamp
+            Dim ramp As IMultiPartColorRamp
             Try
                 'import values and renderer's from last session
                 Dim sr As New StreamReader(installLocation() + "\unique.ctp")
@@ -471,8 +458,8 @@ Partial Public Class frmColorTool
             pUVR.Field(0) = ComboBox1.Text
             ' Features whose value isn't among the listed ones get no default class.
             pUVR.UseDefaultSymbol = False
-            umrd = createRamp(classes, pUVR, unique, uniqueValues, CType(pGFLyr.DisplayFeatureClass.ShapeType, ESRI.ArcGIS.Geometry.esriGeometryType).ToString)
-            pUVR.ColorScheme = umrd.Name
+            ramp = createRamp(classes, pUVR, unique, uniqueValues, pGFLyr.DisplayFeatureClass.ShapeType.ToString)
+            pUVR.ColorScheme = ramp.Name
             ' Set the renderer for the active geo layer.
             pGFLyr.Renderer = pUVR
         Catch
