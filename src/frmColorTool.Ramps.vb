@@ -37,8 +37,7 @@ Partial Public Class frmColorTool
 
             If pWSFactoryTest.IsWorkspace(sTestWorkspace) = True Then
                 pRasterWorkspace = pWSFactoryTest.OpenFromFile(sTestWorkspace, 0)
-                Dim rDS As IRasterDataset = pRasterWorkspace.OpenRasterDataset(sDatasetName)
-                Return rDS
+                Return pRasterWorkspace.OpenRasterDataset(sDatasetName)
             Else
                 Return Nothing
             End If
@@ -95,7 +94,6 @@ Partial Public Class frmColorTool
         Dim colorRampEnumerator As IEnumStyleGalleryItem
         Dim pStyleGalleryItem As IStyleGalleryItem
         Dim pMultiColorRamp As IMultiPartColorRamp
-        Dim pColorRamp As IColorRamp
         Dim sLine As ILineSymbol
         Dim pStyleGallery As StyleGallery
         Dim flip As String = "f"
@@ -110,9 +108,9 @@ Partial Public Class frmColorTool
         Else
             type = "Div"
         End If
-        Dim nullv As String = "N"
+        Dim outlineOption As String = "N"
         If Me.ComboBox9.SelectedIndex = 2 Then
-            nullv = "Y"
+            outlineOption = "Y"
         End If
         'for each different number of classes create a ramp
         pMultiColorRamp = New MultiPartColorRamp
@@ -120,16 +118,16 @@ Partial Public Class frmColorTool
 
         With pMultiColorRamp
             ' The name encodes the form state. For example, ComboBox5 "5", ComboBox6 "A", flipped,
-            ' sequential, no null, and ComboBox3 "X" give "CTP Custom Ramp-5AtSeqN_X".
+            ' sequential, outline option "N", and ComboBox3 "X" give "CTP Custom Ramp-5AtSeqN_X".
             ' removeOldRamps depends on the "CTP Custom Ramp-" prefix.
-            .Name = "CTP Custom Ramp" & "-" & Me.ComboBox5.Text & Me.ComboBox6.Text & flip & type & nullv & "_" & Me.ComboBox3.Text
-            .Size = (classes)
+            .Name = "CTP Custom Ramp" & "-" & Me.ComboBox5.Text & Me.ComboBox6.Text & flip & type & outlineOption & "_" & Me.ComboBox3.Text
+            .Size = classes
             Dim pAlgoRamp As IAlgorithmicColorRamp
             sLine = New SimpleLineSymbol
             ' TextBox1 must hold a number. This line is outside any Try, so a bad width throws out
             ' of createRamp to the caller.
             sLine.Width = Me.TextBox1.Text
-            sLine.Color.RGB = CStr(RGB(Drawing.Color.Black.R, Drawing.Color.Black.G, Drawing.Color.Black.B))
+            sLine.Color.RGB = RGB(Drawing.Color.Black.R, Drawing.Color.Black.G, Drawing.Color.Black.B)
             Dim pRGB As IRgbColor
             pRGB = New RgbColor
             Dim i As Integer
@@ -143,17 +141,17 @@ Partial Public Class frmColorTool
                 pAlgoRamp.ToColor = pRGB
                 pAlgoRamp.CreateRamp(Created)
                 pMultiColorRamp.AddRamp(pAlgoRamp)
-                Dim pLFRGB As IRgbColor
+                Dim pOutlineRGB As IRgbColor
                 Try
-                    pLFRGB = New RgbColor
+                    pOutlineRGB = New RgbColor
                     ' Index 3 gives a null outline colour. Otherwise the outline uses the label's
                     ' colour at index 2.
                     If Me.ComboBox9.SelectedIndex = 3 Then 'changes exist in the ND combos
-                        pLFRGB.NullColor = True
+                        pOutlineRGB.NullColor = True
                     Else 'changes exist in the ND combos
-                        pLFRGB.RGB = RGB(Me.labelArray(i - 1)(2).R, Me.labelArray(i - 1)(2).G, Me.labelArray(i - 1)(2).B)
+                        pOutlineRGB.RGB = RGB(Me.labelArray(i - 1)(2).R, Me.labelArray(i - 1)(2).G, Me.labelArray(i - 1)(2).B)
                     End If
-                    sLine.Color = pLFRGB
+                    sLine.Color = pOutlineRGB
                 Catch ex As Exception
 
                 End Try
@@ -199,8 +197,7 @@ Partial Public Class frmColorTool
             'Throw exception if the number of ramps is not correct
 
             If pMultiColorRamp.NumberOfRamps <> Me.ComboBox5.Text Then
-                Dim ex As New Exception
-                Throw ex
+                Throw New Exception
             End If
             pMultiColorRamp.CreateRamp(Created)
 
@@ -213,7 +210,7 @@ Partial Public Class frmColorTool
             ' name is removed before the new one is added.
             While Not found And Not pStyleGalleryItem Is Nothing
                 pColorRampName = pStyleGalleryItem.Name
-                found = (pColorRampName = "CTP Custom Ramp" & "-" & Me.ComboBox5.Text & Me.ComboBox6.Text & flip & type & nullv & "_" & Me.ComboBox3.Text)
+                found = (pColorRampName = "CTP Custom Ramp" & "-" & Me.ComboBox5.Text & Me.ComboBox6.Text & flip & type & outlineOption & "_" & Me.ComboBox3.Text)
                 If found Then pStyleGallery.RemoveItem(pStyleGalleryItem)
                 pStyleGalleryItem = colorRampEnumerator.Next
             End While
@@ -237,7 +234,6 @@ Partial Public Class frmColorTool
         Dim colorRampEnumerator As IEnumStyleGalleryItem
         Dim pStyleGalleryItem As IStyleGalleryItem
         Dim pMultiColorRamp As IMultiPartColorRamp
-        Dim pColorRamp As IColorRamp
         Dim sLine As ILineSymbol
         Dim pStyleGallery As StyleGallery
         Try
@@ -255,21 +251,21 @@ Partial Public Class frmColorTool
             Else
                 type = "Div"
             End If
-            Dim nullv As String = "N"
+            Dim outlineOption As String = "N"
             If Me.ComboBox9.SelectedIndex = 2 Then
-                nullv = "Y"
+                outlineOption = "Y"
             End If
             'create a colorramp that has the length of the number of classes and has the class colors
             pMultiColorRamp = New MultiPartColorRamp 'multicolorramps are like normal colorramps but also have the option of different colors all put together
             With pMultiColorRamp
-                .Name = "CTP Custom Ramp" & "-" & Me.ComboBox5.Text & Me.ComboBox6.Text & flip & type & nullv & "_" & Me.ComboBox3.Text
+                .Name = "CTP Custom Ramp" & "-" & Me.ComboBox5.Text & Me.ComboBox6.Text & flip & type & outlineOption & "_" & Me.ComboBox3.Text
                 ' Size follows the number of values, but only the first classes values add parts
                 ' to the ramp. With 5 classes and 8 values the ramp has 5 parts.
                 .Size = value.Count
                 Dim pAlgoRamp As IAlgorithmicColorRamp
                 sLine = New SimpleLineSymbol
                 sLine.Width = Me.TextBox1.Text
-                sLine.Color.RGB = CStr(RGB(Drawing.Color.Black.R, Drawing.Color.Black.G, Drawing.Color.Black.B))
+                sLine.Color.RGB = RGB(Drawing.Color.Black.R, Drawing.Color.Black.G, Drawing.Color.Black.B)
                 Dim pRGB As IRgbColor
                 Dim k As Integer
                 For k = 1 To value.Count 'go through the different classes
@@ -288,20 +284,20 @@ Partial Public Class frmColorTool
                         pAlgoRamp.CreateRamp(Created)
                         pMultiColorRamp.AddRamp(pAlgoRamp) 'adds a new ramp to the already existing ramp
                     End If
-                    Dim pLFRGB As IRgbColor
-                    pLFRGB = New RgbColor
+                    Dim pOutlineRGB As IRgbColor
+                    pOutlineRGB = New RgbColor
                     Try
 
                         If Me.ComboBox9.SelectedIndex = 3 Then 'changes exist in the ND combos
-                            pLFRGB.NullColor = True
+                            pOutlineRGB.NullColor = True
                         ElseIf k > classes Then 'changes exist in the ND combos
 
                             Dim j As Integer = (k - 1) Mod classes
-                            pLFRGB.RGB = RGB(Me.labelArray(j)(2).R, Me.labelArray(j)(2).G, Me.labelArray(j)(2).B)
+                            pOutlineRGB.RGB = RGB(Me.labelArray(j)(2).R, Me.labelArray(j)(2).G, Me.labelArray(j)(2).B)
                         Else 'changes exist in the ND combos
-                            pLFRGB.RGB = RGB(Me.labelArray(k - 1)(2).R, Me.labelArray(k - 1)(2).G, Me.labelArray(k - 1)(2).B)
+                            pOutlineRGB.RGB = RGB(Me.labelArray(k - 1)(2).R, Me.labelArray(k - 1)(2).G, Me.labelArray(k - 1)(2).B)
                         End If
-                        sLine.Color = pLFRGB
+                        sLine.Color = pOutlineRGB
                     Catch ex As Exception
 
                     End Try
@@ -349,7 +345,7 @@ Partial Public Class frmColorTool
                 pStyleGalleryItem = colorRampEnumerator.Next
                 While Not found And Not pStyleGalleryItem Is Nothing
                     pColorRampName = pStyleGalleryItem.Name
-                    found = (pColorRampName = "CTP Custom Ramp" & "-" & Me.ComboBox5.Text & Me.ComboBox6.Text & flip & type & nullv & "_" & Me.ComboBox3.Text)
+                    found = (pColorRampName = "CTP Custom Ramp" & "-" & Me.ComboBox5.Text & Me.ComboBox6.Text & flip & type & outlineOption & "_" & Me.ComboBox3.Text)
                     If found Then pStyleGallery.RemoveItem(pStyleGalleryItem)
                     pStyleGalleryItem = colorRampEnumerator.Next
                 End While
@@ -370,17 +366,17 @@ Partial Public Class frmColorTool
 
     ''' <summary>
     ''' Right-pads a numeric string with zeros up to roundval decimals. It never shortens. For
-    ''' example, "3.1" with 3 gives begin = 3 - (3 - 2) = 2, so the result is "3.100".
+    ''' example, "3.1" with 3 gives zerosToAdd = 3 - (3 - 2) = 2, so the result is "3.100".
     ''' </summary>
     Public Function addzeros(ByVal number As String, ByVal roundval As Integer) As String
         Try
             If InStr(number, ".") <> 0 Then 'add zeros at the end if there is a decimal
 
-                Dim begin As Integer = roundval - (number.Length - InStr(number, "."))
-                If begin > 0 Then
-                    Do Until begin <= 0
+                Dim zerosToAdd As Integer = roundval - (number.Length - InStr(number, "."))
+                If zerosToAdd > 0 Then
+                    Do Until zerosToAdd <= 0
                         number = number & "0"
-                        begin = begin - 1
+                        zerosToAdd = zerosToAdd - 1
                     Loop
                 End If
                 Return number
