@@ -28,33 +28,32 @@ Partial Public Class frmColorTool
     ''' saved file through recallLastClassify.
     ''' </summary>
     Sub readLayerSettings()
-        Dim newmap As IMap
-        Dim mydoc As IMxDocument
-        Dim rstlyr As IRasterLayer
-        Dim rcolrampr As IRasterClassifyColorRampRenderer
-        Dim remdxdef As IRasterRenderer
-        Dim rclsui As IRasterClassifyUIProperties
+        Dim pMap As IMap
+        Dim pMxDoc As IMxDocument
+        Dim pRasterLayer As IRasterLayer
+        Dim pRasterClassRen As IRasterClassifyColorRampRenderer
+        Dim pRasterRenderer As IRasterRenderer
+        Dim pRasterClassUIProps As IRasterClassifyUIProperties
 
-        mydoc = m_app.Document
+        pMxDoc = m_app.Document
 
-        Dim lyrcolorname As String
-        Dim laycolor As IRgbColor = Nothing
-        Dim laycolourline As ILineSymbol = Nothing
+        Dim rampName As String
+        Dim outlineColor As IRgbColor = Nothing
+        Dim outlineSymbol As ILineSymbol = Nothing
         Dim savedQuantity As Integer
-        Dim mymp, myfr As Integer
-        ' GetMyFrame fills both values: myfr indexes the map in the document, and mymp the layer
-        ' within that map.
-        GetMyFrame(myfr, mymp)
-        newmap = mydoc.Maps.Item(myfr)
+        Dim layerIndex, mapIndex As Integer
+        ' GetMyFrame fills both values: mapIndex indexes the map in the document, and layerIndex
+        ' the layer within that map.
+        GetMyFrame(mapIndex, layerIndex)
+        pMap = pMxDoc.Maps.Item(mapIndex)
 
-        lyrcolorname = Nothing
+        rampName = Nothing
 
 
         ' 4/9/08 else statement crashed for layer files
-        If TypeOf newmap.Layer(mymp) Is RasterLayer Then
+        If TypeOf pMap.Layer(layerIndex) Is RasterLayer Then
 
-            rstlyr = Nothing
-            rstlyr = newmap.Layer(mymp)
+            pRasterLayer = pMap.Layer(layerIndex)
 
             ' Unique Values applies only to feature layers. The feature branch adds it back, so
             ' the item list depends on the kind of layer read last.
@@ -74,13 +73,13 @@ Partial Public Class frmColorTool
 
                 ' Each assignment is an interface cast. A raster renderer that is not a classify
                 ' color ramp renderer throws here, and the catch falls back to the saved settings.
-                remdxdef = rstlyr.Renderer
-                rcolrampr = remdxdef
-                rclsui = rcolrampr
+                pRasterRenderer = pRasterLayer.Renderer
+                pRasterClassRen = pRasterRenderer
+                pRasterClassUIProps = pRasterClassRen
 
                 ' The method is a class ID string. detectCBDetails maps the same three IDs to the
                 ' same names, so a change in one place belongs in the other.
-                Dim thismethod As String = rclsui.ClassificationMethod.Value
+                Dim thismethod As String = pRasterClassUIProps.ClassificationMethod.Value
 
                 If thismethod = "{62144BE9-E05E-11D1-AAAE-00C04FA334B3}" Then
                     ComboBox2.Text = "Quantiles"
@@ -98,13 +97,13 @@ Partial Public Class frmColorTool
                     pinkList(1) = True
                 End If
 
-                lyrcolorname = rclsui.ColorRamp
+                rampName = pRasterClassUIProps.ColorRamp
 
-                savedQuantity = rcolrampr.ClassCount
+                savedQuantity = pRasterClassRen.ClassCount
 
                 ' Button5.Tag records the legend order and is read again by later steps, so the
                 ' tag, the Low/High labels and the image index are set together.
-                If rcolrampr.SortClassesAscending = True Then
+                If pRasterClassRen.SortClassesAscending = True Then
                     Button5.Tag = "Flip Legend"
                     Label11.Text = "Low"
                     Label12.Text = "High"
@@ -123,11 +122,11 @@ Partial Public Class frmColorTool
                 Return
             End Try
 
-        ElseIf TypeOf newmap.Layer(mymp) Is FeatureLayer Then
+        ElseIf TypeOf pMap.Layer(layerIndex) Is FeatureLayer Then
             ' if string comes back empty no renderer populates UI from last use
 
-            Dim teelyr As IGeoFeatureLayer
-            teelyr = newmap.Layer(mymp)
+            Dim pGFLyr As IGeoFeatureLayer
+            pGFLyr = pMap.Layer(layerIndex)
 
             If ComboBox2.Items.Contains("Unique Values") = False Then
                 ComboBox2.Items.Add("Unique Values")
@@ -140,13 +139,13 @@ Partial Public Class frmColorTool
 
             Try
 
-                If teelyr Is Nothing = False And TypeOf teelyr.Renderer Is IClassBreaksRenderer Then
+                If pGFLyr Is Nothing = False And TypeOf pGFLyr.Renderer Is IClassBreaksRenderer Then
 
                     Dim mycbr As IClassBreaksRenderer
-                    mycbr = teelyr.Renderer
+                    mycbr = pGFLyr.Renderer
                     savedQuantity = mycbr.BreakCount
 
-                    Select Case teelyr.DisplayFeatureClass.ShapeType.ToString
+                    Select Case pGFLyr.DisplayFeatureClass.ShapeType.ToString
                         Case "esriGeometryPolygon"
                             Dim symbolfill As ISimpleFillSymbol
                             ' The first break's symbol stands for the outline of the whole layer.
@@ -154,14 +153,14 @@ Partial Public Class frmColorTool
                             ' below ignores it, and processFormSettings still runs with what was
                             ' read so far.
                             symbolfill = mycbr.Symbol(0)
-                            laycolourline = symbolfill.Outline
-                            laycolor = laycolourline.Color
-                            TextBox1.Text = laycolourline.Width
+                            outlineSymbol = symbolfill.Outline
+                            outlineColor = outlineSymbol.Color
+                            TextBox1.Text = outlineSymbol.Width
 
                             ComboBox9.Enabled = True
                             GroupBox7.Text = "Outline Properties"
 
-                        ' Lines have no outline, so laycolor stays Nothing and processFormSettings
+                        ' Lines have no outline, so outlineColor stays Nothing and processFormSettings
                         ' selects "none" for the outline option.
                         Case "esriGeometryPolyline"
                             Dim symbolline As ISimpleLineSymbol
@@ -179,12 +178,12 @@ Partial Public Class frmColorTool
                             ' A marker stores its outline as a color and size rather than a line
                             ' symbol. A new line symbol carries them so the rest of the code
                             ' treats them like a polygon outline.
-                            laycolourline = New SimpleLineSymbol
+                            outlineSymbol = New SimpleLineSymbol
 
-                            laycolourline.Color = symbolmarker.OutlineColor
-                            laycolourline.Width = symbolmarker.OutlineSize
-                            laycolor = laycolourline.Color
-                            TextBox1.Text = laycolourline.Width
+                            outlineSymbol.Color = symbolmarker.OutlineColor
+                            outlineSymbol.Width = symbolmarker.OutlineSize
+                            outlineColor = outlineSymbol.Color
+                            TextBox1.Text = outlineSymbol.Width
 
                             ComboBox9.Enabled = True 'enable for Markers
                             GroupBox7.Text = "Outline Properties"
@@ -194,28 +193,28 @@ Partial Public Class frmColorTool
                     End Select ' end select
 
                     ' 1.0.1.10
-                    lyrcolorname = detectCBDetails(teelyr)
+                    rampName = detectCBDetails(pGFLyr)
                     ' detectCBDetails has no Try of its own. If it throws, these two calls are
                     ' skipped, and the empty catch below lets processFormSettings run with the
                     ' values already gathered.
-                    Call detectDataExclusion(teelyr)
-                    Call detectLegendInfo(teelyr)
+                    Call detectDataExclusion(pGFLyr)
+                    Call detectLegendInfo(pGFLyr)
 
-                ElseIf TypeOf teelyr.Renderer Is IUniqueValueRenderer Then
+                ElseIf TypeOf pGFLyr.Renderer Is IUniqueValueRenderer Then
 
-                    Dim mytve As IUniqueValueRenderer
-                    mytve = teelyr.Renderer
+                    Dim pUVR As IUniqueValueRenderer
+                    pUVR = pGFLyr.Renderer
 
-                    lyrcolorname = mytve.ColorScheme
+                    rampName = pUVR.ColorScheme
 
-                    Select Case teelyr.DisplayFeatureClass.ShapeType.ToString
+                    Select Case pGFLyr.DisplayFeatureClass.ShapeType.ToString
 
                         Case "esriGeometryPolygon"
                             Dim symbolfill2 As ISimpleFillSymbol
-                            symbolfill2 = mytve.Symbol(mytve.Value(0))
-                            laycolourline = symbolfill2.Outline
-                            laycolor = laycolourline.Color
-                            TextBox1.Text = laycolourline.Width
+                            symbolfill2 = pUVR.Symbol(pUVR.Value(0))
+                            outlineSymbol = symbolfill2.Outline
+                            outlineColor = outlineSymbol.Color
+                            TextBox1.Text = outlineSymbol.Width
 
                             ComboBox9.Enabled = True
                             GroupBox7.Text = "Outline Properties"
@@ -223,7 +222,7 @@ Partial Public Class frmColorTool
                         Case "esriGeometryPolyline"
 
                             Dim symbolline2 As ISimpleLineSymbol
-                            symbolline2 = mytve.Symbol(mytve.Value(0))
+                            symbolline2 = pUVR.Symbol(pUVR.Value(0))
 
                             TextBox1.Text = symbolline2.Width
 
@@ -234,13 +233,13 @@ Partial Public Class frmColorTool
                         Case "esriGeometryPoint"
 
                             Dim symbolmarker2 As ISimpleMarkerSymbol
-                            symbolmarker2 = mytve.Symbol(mytve.Value(0))
-                            laycolourline = New SimpleLineSymbol
+                            symbolmarker2 = pUVR.Symbol(pUVR.Value(0))
+                            outlineSymbol = New SimpleLineSymbol
 
-                            laycolourline.Color = symbolmarker2.OutlineColor
-                            laycolourline.Width = symbolmarker2.OutlineSize
-                            laycolor = laycolourline.Color
-                            TextBox1.Text = laycolourline.Width
+                            outlineSymbol.Color = symbolmarker2.OutlineColor
+                            outlineSymbol.Width = symbolmarker2.OutlineSize
+                            outlineColor = outlineSymbol.Color
+                            TextBox1.Text = outlineSymbol.Width
 
                             ComboBox9.Enabled = True 'enable for Markers
                             GroupBox7.Text = "Outline Properties"
@@ -249,8 +248,8 @@ Partial Public Class frmColorTool
                             ' can't really do anything until someone draws something
                     End Select ' end select
 
-                    Dim flnum As Integer
-                    Dim uvarr As ESRI.ArcGIS.esriSystem.Array
+                    Dim valueIndex As Integer
+                    Dim labels As ESRI.ArcGIS.esriSystem.Array
 
                     ' 10.0.1.5
                     displayUVRform = False
@@ -259,8 +258,8 @@ Partial Public Class frmColorTool
                     ComboBox2.SelectedIndex = 3
                     displayUVRform = True
 
-                    ComboBox1.Text = mytve.Field(0)
-                    If ComboBox1.Text <> mytve.Field(0) Then
+                    ComboBox1.Text = pUVR.Field(0)
+                    If ComboBox1.Text <> pUVR.Field(0) Then
                         ComboBox1.SelectedIndex = 0
                         pinkList(0) = True
                     Else
@@ -274,25 +273,25 @@ Partial Public Class frmColorTool
                         flipRamp()
                     End If
 
-                    uvarr = New ESRI.ArcGIS.esriSystem.Array
+                    labels = New ESRI.ArcGIS.esriSystem.Array
 
                     ' Every stored value is selected in the values form and its label collected,
                     ' and the labels go to the form in one call after the loop. With no values the
                     ' loop is skipped and an empty array is passed.
-                    For flnum = 0 To (mytve.ValueCount - 1)
+                    For valueIndex = 0 To (pUVR.ValueCount - 1)
 
-                        myvalfrm.selectThisValue(mytve.Value(flnum))
+                        myvalfrm.selectThisValue(pUVR.Value(valueIndex))
 
                         'add value
-                        uvarr.Add(mytve.Label(mytve.Value(flnum)))
+                        labels.Add(pUVR.Label(pUVR.Value(valueIndex)))
 
-                    Next flnum
+                    Next valueIndex
 
-                    myvalfrm.addValues(uvarr)
+                    myvalfrm.addValues(labels)
 
                 Else
 
-                    Select Case teelyr.DisplayFeatureClass.ShapeType.ToString
+                    Select Case pGFLyr.DisplayFeatureClass.ShapeType.ToString
 
                         Case "esriGeometryPolygon"
                             ComboBox9.Enabled = True
@@ -333,9 +332,9 @@ Partial Public Class frmColorTool
         ' 6/27/07 : moved down
         Try
             ' Reached only after the raster branch succeeded or a feature layer had a class-breaks
-            ' or unique-values renderer. lyrcolorname can still be Nothing here if the feature
+            ' or unique-values renderer. rampName can still be Nothing here if the feature
             ' branch failed early.
-            processFormSettings(lyrcolorname, savedQuantity, laycolor)
+            processFormSettings(rampName, savedQuantity, outlineColor)
 
         Catch ex As Exception
             recallLastClassify()
@@ -617,23 +616,18 @@ Partial Public Class frmColorTool
     ''' when a clause is present). Lines are read by position, so the file must keep this order.
     ''' </summary>
     Private Sub recallLastClassify()
-        Dim colctr As Integer '  This variable refers to the radio button clicked on the interface, the number of colors/intervals wanted
-        Dim revdirection As String = ""
         Dim schname As String 'This variable stores the name of the color ramp associated with the last classification
         Dim classmethod As String
-        Dim qty As Integer 'This variables stores the intervals requested in the last classification
-        Dim revsct As Boolean ' whether color ramp got reversed in last classification
-        Dim mymethod, mykeyfield As String 'the last key field and classification method ( example: Definedinterval, natural breaks)
+        Dim rampFlipped As Boolean ' whether color ramp got reversed in last classification
+        Dim textLine As String ' a line read for its direction or ramp family
+        Dim mykeyfield As String 'the last key field
         Dim sr As System.IO.StreamReader = Nothing
-        Dim pos As Integer
-        Dim tim, ctr As Integer
-        Dim nolbl As String
-        Dim symfile As String = "empty" ' initialize
-        Dim strexfile As String = ","
+        Dim decimalsIndex, classCount As Integer
+        Dim outlineCode As String = "empty" ' initialize
+        Dim exclusionClause As String = ","
 
-        qty = 0
-        revsct = False
-        mymethod = ""
+        rampFlipped = False
+        textLine = ""
         Try
             Try
                 sr = New System.IO.StreamReader(installLocation() + "\prev.ctp")
@@ -649,17 +643,17 @@ Partial Public Class frmColorTool
 
             schname = sr.ReadLine()
 
-            mymethod = sr.ReadLine()
-            If mymethod = "Flipped" Then
-                revsct = True
+            textLine = sr.ReadLine()
+            If textLine = "Flipped" Then
+                rampFlipped = True
             End If
 
-            symfile = sr.ReadLine()
+            outlineCode = sr.ReadLine()
 
             ' Outline codes are applied only while the outline combo is enabled; readLayerSettings
             ' disables it for line layers.
             If ComboBox9.Enabled = True Then
-                Select Case symfile
+                Select Case outlineCode
                     Case "1"
                         ComboBox9.SelectedIndex = 0  'black
                     Case "2"
@@ -678,26 +672,25 @@ Partial Public Class frmColorTool
 
                         Label16.BackColor = Color.FromArgb(r, g, b)
                 End Select
-            ElseIf symfile = "3" Then ' a custom colour's lines are in the file whatever the combo's state
+            ElseIf outlineCode = "3" Then ' a custom colour's lines are in the file whatever the combo's state
                 sr.ReadLine() : sr.ReadLine() : sr.ReadLine()
             End If
 
-            nolbl = sr.ReadLine
-            TextBox1.Text = nolbl
+            TextBox1.Text = sr.ReadLine
             classmethod = sr.ReadLine
-            tim = sr.ReadLine
-            ctr = sr.ReadLine
-            ' Reuses mymethod: the second line only set revsct, and this line holds the ramp
+            decimalsIndex = sr.ReadLine
+            classCount = sr.ReadLine
+            ' Reuses textLine: the second line only set rampFlipped, and this line holds the ramp
             ' family. Here the family is "Qual", while ramp names use "Qua".
-            mymethod = sr.ReadLine
+            textLine = sr.ReadLine
             mykeyfield = sr.ReadLine
             Button5.Tag = sr.ReadLine
-            strexfile = sr.ReadLine
+            exclusionClause = sr.ReadLine
 
 
-            If strexfile <> "false" Then ' dxruled is there
+            If exclusionClause <> "false" Then ' dxruled is there
                 CheckBox1.Checked = True
-                TextBox2.Text = strexfile
+                TextBox2.Text = exclusionClause
                 Button7.BackColor = Color.FromArgb(sr.ReadLine, sr.ReadLine, sr.ReadLine)
             End If
             sr.Close()
@@ -715,7 +708,7 @@ Partial Public Class frmColorTool
 
         Try
 
-            Select Case mymethod
+            Select Case textLine
                 Case "Seq" ' Sequential
                     RadioButton5.Checked = True
                 Case "Qual"
@@ -736,7 +729,7 @@ Partial Public Class frmColorTool
             ' The index is the count minus 3, so a count of 7 selects index 4. An index out of
             ' range throws, and the catch then skips every later step, so the order of these steps
             ' decides what survives a bad value.
-            ComboBox5.SelectedIndex = ctr - 3
+            ComboBox5.SelectedIndex = classCount - 3
 
             ' 10.0.1.5
             displayUVRform = False
@@ -761,20 +754,20 @@ Partial Public Class frmColorTool
                 Button10.Enabled = False
             End If
 
-            ComboBox6.SelectedIndex = tim
-            If ComboBox6.SelectedIndex <> tim Then
+            ComboBox6.SelectedIndex = decimalsIndex
+            If ComboBox6.SelectedIndex <> decimalsIndex Then
                 ComboBox6.SelectedIndex = 0
                 pinkList(5) = True
             End If
 
-            If revsct = True Then
+            If rampFlipped = True Then
                 If Button3.Tag = "Flip Ramp" Then 'yes button label will say reverse invert
                     flipRamp()
                 End If
-            ElseIf revsct = False Then
+            ElseIf rampFlipped = False Then
                 If Button3.Tag = "Un-Flip Ramp" Then ' moved again
                     flipRamp()
-                End If 'end revsct
+                End If 'end rampFlipped
             End If
 
             ' Any tag other than "Flip Legend" is treated as descending order.
