@@ -24,11 +24,7 @@ Partial Public Class frmColorTool
     Friend WithEvents Button6 As System.Windows.Forms.Button
 
     Private Sub makeDefault()
-        Dim x As String = ""
         Dim file As IO.StreamWriter
-        Dim myStr As String = "ANYTHINGBUT.hi"
-        Dim splitter As String = ","
-        Dim ls As Integer = 0
         Try
             Dim fso As Object = CreateObject("Scripting.FileSystemObject")
             Dim myfolder As String = installLocation()
@@ -67,7 +63,7 @@ Partial Public Class frmColorTool
     Public Function RoundAdv(ByVal dVal As Double, Optional ByVal iPrecision As Integer = 0) As Double
         Dim sDecimal As String
         Dim index As Integer
-        Dim sng As Double
+        Dim increment As Double
         ' The Double becomes text in the current culture. If that culture uses a comma decimal, or
         ' the text is in exponent form, no "." is found and dVal comes back unrounded.
         Dim sVal As String = dVal
@@ -84,11 +80,11 @@ Partial Public Class frmColorTool
                     Case "0", "1", "2", "3", "4"
                         sDecimal = Mid$(sDecimal, 1, iPrecision + 1)
                     Case "5", "6", "7", "8", "9"
-                        sng = 1
+                        increment = 1
                         For index = 0 To iPrecision - 1
-                            sng = sng * 0.1
+                            increment = increment * 0.1
                         Next
-                        sDecimal = Val(Mid$(sDecimal, 1, iPrecision + 1)) + sng
+                        sDecimal = Val(Mid$(sDecimal, 1, iPrecision + 1)) + increment
                         ' A leading "1" means the sum reached 1, so the carry moves into the
                         ' integer part, away from zero, and no decimals remain.
                         If Mid(sDecimal, 1, 1) = "1" Then
@@ -115,11 +111,11 @@ Partial Public Class frmColorTool
         Try
             Dim pMxDoc As IMxDocument
             pMxDoc = m_app.Document
-            Dim intInt As Integer
-            Dim intint2 As Integer
-            GetMyFrame(intInt, intint2)
+            Dim mapIndex As Integer
+            Dim layerIndex As Integer
+            GetMyFrame(mapIndex, layerIndex)
             Dim pmap As IMap
-            pmap = pMxDoc.Maps.Item(intInt)
+            pmap = pMxDoc.Maps.Item(mapIndex)
             Dim v As IActiveView
             v = pMxDoc.PageLayout
             Dim pGc As IGraphicsContainer
@@ -181,9 +177,9 @@ Partial Public Class frmColorTool
 
     Private Sub LinkLabel3_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
         Try
-            Dim myvar As String = System.Reflection.Assembly.GetExecutingAssembly().Location
-            myvar = System.IO.Path.GetDirectoryName(myvar)
-            System.Diagnostics.Process.Start(myvar & "\ColorTool_2.chm")
+            Dim folder As String = System.Reflection.Assembly.GetExecutingAssembly().Location
+            folder = System.IO.Path.GetDirectoryName(folder)
+            System.Diagnostics.Process.Start(folder & "\ColorTool_2.chm")
         Catch ex As Exception
 
         End Try
@@ -278,14 +274,14 @@ Partial Public Class frmColorTool
         Try
             Dim pMxDoc As IMxDocument
             pMxDoc = m_app.Document
-            Dim intInt As Integer
-            Dim intint2 As Integer
-            GetMyFrame(intInt, intint2)
+            Dim mapIndex As Integer
+            Dim layerIndex As Integer
+            GetMyFrame(mapIndex, layerIndex)
             Dim pmap As IMap
-            pmap = pMxDoc.Maps.Item(intInt)
-            If TypeOf pmap.Layer(intint2) Is ESRI.ArcGIS.Carto.FeatureLayer Then
+            pmap = pMxDoc.Maps.Item(mapIndex)
+            If TypeOf pmap.Layer(layerIndex) Is ESRI.ArcGIS.Carto.FeatureLayer Then
                 Dim pfeaturelayer As IGeoFeatureLayer
-                pfeaturelayer = pmap.Layer(intint2)
+                pfeaturelayer = pmap.Layer(layerIndex)
                 Select Case pfeaturelayer.DisplayFeatureClass.ShapeType.ToString
                     Case "esriGeometryPolygon", "esriGeometryPolyline", "esriGeometryPoint"
 
@@ -295,7 +291,7 @@ Partial Public Class frmColorTool
                 End Select
 
             Else
-                If TypeOf pmap.Layer(intint2) Is ESRI.ArcGIS.Carto.RasterLayer Then
+                If TypeOf pmap.Layer(layerIndex) Is ESRI.ArcGIS.Carto.RasterLayer Then
 
                 Else
                     If MsgBox("ColorTool was unable to determine the selected layer's type." & vbCrLf & "The results may be unexpected if you proceed.", MsgBoxStyle.OkCancel, "Warning") = vbCancel Then Exit Sub
@@ -502,7 +498,7 @@ Partial Public Class frmColorTool
         Try
             If automatic = True Then
                 If ComboBox3.Items.Count > 0 Then
-                    Dim unique As Integer = ComboBox5.SelectedIndex
+                    Dim countIndex As Integer = ComboBox5.SelectedIndex
                     hascolors = True
                     ' Passes the text between "(" and the last character. For "Reds (Seq)" that is
                     ' "Seq". Without "(", the whole text minus its last character is passed.
@@ -510,8 +506,8 @@ Partial Public Class frmColorTool
 
                     ' Keeps the previous class count if the new ramp offers it. Otherwise it falls
                     ' back to the largest count and sets pinkList(4).
-                    If ComboBox5.Items.Count >= unique + 1 Then
-                        ComboBox5.SelectedIndex = unique
+                    If ComboBox5.Items.Count >= countIndex + 1 Then
+                        ComboBox5.SelectedIndex = countIndex
                         pinkList(4) = False
                     Else
                         ComboBox5.SelectedIndex = ComboBox5.Items.Count - 1
@@ -533,12 +529,12 @@ Partial Public Class frmColorTool
 
             automatic = True
             If ComboBox3.Items.Count > 0 Then
-                Dim unique As Integer = ComboBox5.SelectedIndex
+                Dim countIndex As Integer = ComboBox5.SelectedIndex
                 hascolors = True
                 getRamp(Mid(ComboBox3.Text, InStr(ComboBox3.Text, "(") + 1, ComboBox3.Text.Length - InStr(ComboBox3.Text, "(") - 1))
 
-                If ComboBox5.Items.Count >= unique + 1 Then
-                    ComboBox5.SelectedIndex = unique
+                If ComboBox5.Items.Count >= countIndex + 1 Then
+                    ComboBox5.SelectedIndex = countIndex
                     pinkList(4) = False
                 Else
                     ComboBox5.SelectedIndex = ComboBox5.Items.Count - 1
