@@ -34,8 +34,7 @@ Partial Public Class ColorTool9
 
 #Region "COM Registration Function(s)"
     ''' <summary>
-    ''' ClassId must stay equal to the CLSID that VELNOMEX_Toolbar adds, or the toolbar no longer
-    ''' holds this command.
+    ''' ClassId is the CLSID by which VELNOMEX_Toolbar holds this command.
     ''' </summary>
     Public Const ClassId As String = "A5BFEFF7-C930-4A17-ABD7-4EDC1BD960E1"
     Public Const InterfaceId As String = "4A08573A-B4B4-401F-912A-9D5E209D8FFE"

@@ -53,9 +53,8 @@ Public NotInheritable Class VELNOMEX_Toolbar
 #End Region
 
     Public Sub New()
-        ' This CLSID must equal ColorTool9.ClassId, because it is how the toolbar finds its only
-        ' command. Changing either one breaks the link.
-        MyBase.AddItem("{A5BFEFF7-C930-4A17-ABD7-4EDC1BD960E1}", 1)
+        ' The toolbar finds its only command by the command's CLSID.
+        MyBase.AddItem("{" & ColorTool9.ClassId & "}", 1)
     End Sub
 
 #Region "Public properties"
